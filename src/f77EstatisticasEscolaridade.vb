@@ -1,0 +1,5 @@
+Option Strict Off
+Option Explicit On
+Friend Class f77EstatisticasEscolaridade
+    Inherits VBLibrary.VB6Form
+End Class
