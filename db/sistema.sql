@@ -1,5 +1,5 @@
 -- The module's own system tables: users and levels, their companies and privileges, audit trail,
--- module options and parameters, restricted hours.
+-- module options and parameters, restricted hours (when a user may not work).
 CREATE TABLE SIS_NIVEL (
   nivNivel SMALLINT NOT NULL,
   nivNome VARCHAR(40),

@@ -510,6 +510,8 @@ Namespace Global.CRPLst80
 
         Protected Overrides Sub OnShown(ByVal e As EventArgs)
             MyBase.OnShown(e)
+            ' Under Mono a VB6Form loaded before ShowDialog (as Show(1) does) opens disabled.
+            If Not Enabled Then Enabled = True
             txtLocaliza.Focus()
         End Sub
     End Class

@@ -27,7 +27,10 @@ Namespace Global.CRToolBar80
             {"LOCALIZA", "Localizar"},
             {"IMPRIME", "Imprimir"}}
         Private Const KEY_SAI As String = "SAI"
+        ''' <summary>Image size without and with captions: the bar keeps its height (39 on the screens) either way.</summary>
         Private Const TAM_IMAGEM As Integer = 24
+        Private Const TAM_IMAGEM_TITULO As Integer = 16
+        Private Const ALTURA_PADRAO As Integer = 39
 
         Private ReadOnly mBarra As ToolStrip
         Private ReadOnly mItens As New Dictionary(Of String, ToolStripItem)(StringComparer.Ordinal)
@@ -55,6 +58,7 @@ Namespace Global.CRToolBar80
             mBarra.Items.Add(fCriaBotao(KEY_SAI, "Sair"))
             Controls.Add(mBarra)
             Dock = DockStyle.Top
+            Height = ALTURA_PADRAO
             CR_SetBarra("")
             sAjustaTitulos()
         End Sub
@@ -102,7 +106,6 @@ Namespace Global.CRToolBar80
             Next
             mSeparador.Available = bAlgum
             fItem(KEY_SAI).Available = True
-            sAjustaAltura()
         End Sub
 
         ''' <summary>Shows (True) or hides the buttons' captions under their images.</summary>
@@ -160,10 +163,16 @@ Namespace Global.CRToolBar80
             Return it
         End Function
 
+        ''' <summary>Captions under smaller images, or larger images alone: the bar's height stays.</summary>
         Private Sub sAjustaTitulos()
             Dim it As ToolStripItem
+            Dim iTam As Integer = If(mMostraTitulo, TAM_IMAGEM_TITULO, TAM_IMAGEM)
+            mBarra.SuspendLayout()
+            mBarra.ImageScalingSize = New Size(iTam, iTam)
             For Each it In mBarra.Items
                 If TypeOf it Is ToolStripButton Then
+                    If it.Image IsNot Nothing Then it.Image.Dispose()
+                    it.Image = New Bitmap(iTam, iTam)
                     If mMostraTitulo Then
                         it.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
                         it.TextImageRelation = TextImageRelation.ImageAboveText
@@ -172,26 +181,13 @@ Namespace Global.CRToolBar80
                     End If
                 End If
             Next
-            sAjustaAltura()
-        End Sub
-
-        ''' <summary>The bar is as high as its buttons (taller with captions).</summary>
-        Private Sub sAjustaAltura()
-            Dim iAltura As Integer = TAM_IMAGEM + 15
-            If mMostraTitulo Then iAltura += Font.Height + 4
-            If Dock = DockStyle.Top OrElse Dock = DockStyle.Bottom OrElse Dock = DockStyle.None Then Height = iAltura
-        End Sub
-
-        Protected Overrides Sub OnFontChanged(ByVal e As EventArgs)
-            MyBase.OnFontChanged(e)
-            sAjustaAltura()
+            mBarra.ResumeLayout()
         End Sub
 
         Private Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub
 
         Private Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
-            sAjustaAltura()
         End Sub
     End Class
 

@@ -134,6 +134,7 @@ Partial Class MDIIndicadores
         '
         Me.Timer1.Name6 = "Timer1"
         Me.Timer1.ParentForm = Me
+        Me.Timer1.Interval = 1000
         '
         'picSelEmp
         '

@@ -12,15 +12,15 @@ Namespace Global.CR77Lib
         Public CR_TipoRestricao As Short
 
         ''' <summary>
-        ''' True when the user may work now: SIS_RESTRICAO_HORARIO holds the allowed hours of the
-        ''' user's week day (no row for the day: no restriction). ProcAtivo above 0 (a report being
-        ''' generated) keeps the session going.
+        ''' True when the user is in restricted hours now: SIS_RESTRICAO_HORARIO holds the hours of the
+        ''' week day when the user may not work. ProcAtivo above 0 (a report being generated) lets the
+        ''' session go on.
         ''' </summary>
         Public Function CR_f77VerificaRestrHorario(ByVal UsrNome As String, ByVal ProcAtivo As Object) As Boolean
-            If Val(ProcAtivo & "") > 0 Then Return True
+            If Val(ProcAtivo & "") > 0 Then Return False
             Dim rs As ADODB.Recordset = fConsulta("SELECT rhoHoraInicio, rhoHoraFim FROM SIS_RESTRICAO_HORARIO WHERE rhoCodUsuario = ? AND rhoDiaSemana = ?",
                                                   UCase(UsrNome), Weekday(Now))
-            If rs.EOF Then Return True
+            If rs.EOF Then Return False
             Dim sAgora As String = Now.ToString("HH\:mm")
             Return sAgora >= CStr(rs.Fields("rhoHoraInicio").Value) And sAgora <= CStr(rs.Fields("rhoHoraFim").Value)
         End Function

@@ -186,7 +186,7 @@ Namespace VBLibrary
         End Sub
     End Class
 
-    ''' <summary>A masked edit box; FormattedText is the text as shown, literals included.</summary>
+    ''' <summary>A masked edit box; FormattedText is the text as shown, literals and prompts included.</summary>
     Public Class VB6MaskEdBox
         Inherits MaskedTextBox
 
@@ -195,7 +195,8 @@ Namespace VBLibrary
 
         Public Property FormattedText As String
             Get
-                Return Text
+                If Mask = "" Then Return Text
+                Return MaskedTextProvider.ToString(True, True)
             End Get
             Set(value As String)
                 Text = value

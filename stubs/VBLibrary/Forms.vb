@@ -136,16 +136,17 @@ Namespace VBLibrary
         ''' <summary>Show(0) modeless, Show(1) modal (VB6 vbModal).</summary>
         Public Overloads Sub Show(Modal As Object, Optional OwnerForm As Object = Nothing)
             If IsDisposed Then Return
-            LoadForm()
-            If IsDisposed Then Return
             If CInt(Modal) = 1 Then
                 If VB6Methods.ModalHandler IsNot Nothing Then
-                    VB6Methods.ModalHandler(Me)
+                    LoadForm()
+                    If Not IsDisposed Then VB6Methods.ModalHandler(Me)
                     Return
                 End If
                 If Visible Then Visible = False
                 ShowDialog(TryCast(OwnerForm, IWin32Window))
             Else
+                LoadForm()
+                If IsDisposed Then Return
                 If mMDIChild AndAlso MdiParent Is Nothing AndAlso Not TypeOf Me Is VB6MdiForm Then
                     Dim mdi = VisualBasic6_Support.Forms6.OfType(Of VB6MdiForm)().FirstOrDefault(Function(f) Not f.IsDisposed)
                     If mdi IsNot Nothing Then MdiParent = mdi
