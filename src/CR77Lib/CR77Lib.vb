@@ -267,12 +267,17 @@ Namespace Global.CR77Lib
             Return Licenca.ServidorLicenca.Consulta(CR77LibLogin.HSIS.NroChaveModKey, CR77LibLogin.HSIS.NroModulo, sMotivo)
         End Function
 
-        ''' <summary>True when a program whose window title or name is Titulo is running.</summary>
+        ''' <summary>The programs the module starts, by the title of their window.</summary>
+        Private ReadOnly ProgramasPorTitulo As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {{"Calculadora", "calc"}}
+
+        ''' <summary>True when a program whose window title is Titulo (or that program itself) is running.</summary>
         Public Function CR_f76Executando(ByVal Titulo As String) As Boolean
+            Dim sPrograma As String = ""
+            If Not ProgramasPorTitulo.TryGetValue(Titulo, sPrograma) Then sPrograma = Titulo
             For Each p As Process In Process.GetProcesses()
                 Try
                     If String.Equals(p.MainWindowTitle, Titulo, StringComparison.OrdinalIgnoreCase) Then Return True
-                    If String.Equals(p.ProcessName, Titulo, StringComparison.OrdinalIgnoreCase) Then Return True
+                    If String.Equals(p.ProcessName, sPrograma, StringComparison.OrdinalIgnoreCase) Then Return True
                 Catch
                 End Try
             Next

@@ -50,10 +50,10 @@ Public Module VisualBasic6_Support
             End Get
         End Property
 
-        ''' <summary>True when another copy of this program runs (its process id is kept in a file).</summary>
+        ''' <summary>True when another copy of this program (the same file) runs; its process id is kept in a file.</summary>
         Public ReadOnly Property PrevInstance As Boolean
             Get
-                Dim name = IO.Path.GetFileNameWithoutExtension(Programa.Location)
+                Dim name = IO.Path.GetFileNameWithoutExtension(Programa.Location) & "-" & Hex(Programa.Location.Aggregate(17, Function(h, c) (h * 31 + AscW(c)) And &HFFFFFF))
                 Dim pidFile = IO.Path.Combine(IO.Path.GetTempPath(), name & ".pid")
                 Dim mine = Process.GetCurrentProcess().Id
                 Try
