@@ -724,9 +724,9 @@ ProxReg:
             Report1.SetFormula("ExibeDetalhe= 1", 4)
         End If
         If opAvaliacao(0).Value Then
-            Report1.SetFormula("TpAvaliacao= 1", 5)
+            Report1.SetFormula("TpAvaliacao= 1", 6)
         Else
-            Report1.SetFormula("TpAvaliacao= 2", 5)
+            Report1.SetFormula("TpAvaliacao= 2", 6)
         End If
         If opGeracao(0).Value Then
             Report1.SetFormula("TituloGrafico= 'Total de Colaboradores Desligados'", 5)
