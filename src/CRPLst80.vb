@@ -90,13 +90,18 @@ Namespace Global.CRPLst80
             End Set
         End Property
 
-        ''' <summary>The query after FROM: the table, and a WHERE where the caller gives one.</summary>
+        ''' <summary>
+        ''' The query after FROM: the table, and a WHERE where the caller gives one. A new query drops
+        ''' the orders of the last one (the callers set Sql first, then the orders they need).
+        ''' </summary>
         Public Property Sql As String
             Get
                 Return mSql
             End Get
             Set(ByVal value As String)
                 mSql = If(value, "")
+                mSqlOrdCod = ""
+                mSqlOrdAlfa = ""
             End Set
         End Property
 
