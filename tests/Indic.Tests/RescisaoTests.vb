@@ -82,6 +82,29 @@ Public Class RescisaoTests
     End Sub
 
     <Fact>
+    Public Sub Imprime_GpsEspecifica_EscolhidaPorDescricaoDepoisDaListaDeLotacoes()
+        Dim tela = AbreTela()
+        Sessao.Executa("DELETE FROM GPRS")
+        Sessao.Executa("INSERT INTO GPRS VALUES ('001', 1, 'GPS Um', 0), ('001', 2, 'GPS Dois', NULL)")
+        Sessao.Executa("UPDATE PESSOA_FUNC SET pfuCodGRPS = 2 WHERE pfuCodPessoa IN (1, 2)")
+        VBLibrary.VB6Methods.ModalHandler = Sub(f) DirectCast(f, CRPLst80.fPickList).Cancela()
+        tela.cmdPLst(1).PerformClick()
+        tela.opCriQbr(1).Value = True
+        VBLibrary.VB6Methods.ModalHandler = Sub(f)
+                                                Dim p As CRPLst80.fPickList = f
+                                                p.Ordena(True)
+                                                p.SelecionaCodigo("2")
+                                                p.Confirma()
+                                            End Sub
+        tela.cmdPLst(1).PerformClick()
+        VBLibrary.VB6Methods.ModalHandler = Nothing
+        tela.lstCauResc.Selected(0) = True
+        tela.CRTBAR1.Clica("IMPRIME")
+        Assert.Empty(Sessao.Mensagens)
+        Assert.Equal("1:10:202401 / 2", Linhas())
+    End Sub
+
+    <Fact>
     Public Sub Imprime_Criticas()
         Dim tela = AbreTela()
         tela.lstTpPes.Selected(0) = False
