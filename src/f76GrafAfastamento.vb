@@ -664,7 +664,6 @@ Trata_Erro:
 
           PL1.Sql = "GPRS WHERE grpCodEmpresa='" & Replace(CR77LibLogin.HSIS.CodEmpresa, "'", "''") & "' AND (grpHabilitado = 0 OR grpHabilitado Is Null)"
           PL1.SqlOrdCod = "ORDER BY grpCodGRPS ASC"
-          PL1.SqlOrdAlfa = "ORDER BY grpDenominacao ASC"
         Else
           PL1.Tipo = CRPLst80.crEnumTipoPickList.CR_PL_LISTA_SIMPLES
           PL1.Titulo = "Área Física"
