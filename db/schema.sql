@@ -34,6 +34,7 @@ CREATE TABLE PESSOA_PESS (
   pesNomeExtenso VARCHAR(100),
   pesNroFilial SMALLINT,
   pesMatrExterna INT,
+  pesCidade VARCHAR(50),
   PRIMARY KEY (pesCodPessoa)
 );
 
@@ -53,6 +54,8 @@ CREATE TABLE PESSOA_FIS_FUNC (
   pffCAGEDCausaResc VARCHAR(2),
   pffCAGEDTpAdmissao VARCHAR(2),
   pffCodCargo VARCHAR(8),
+  pffDtNascimento DATETIME,
+  pffSalario DECIMAL(15,2),
   PRIMARY KEY (pffCodPessoa)
 );
 
