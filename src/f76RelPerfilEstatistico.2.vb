@@ -103,10 +103,10 @@ Partial Class f76RelPerfilEstatistico
             Filtro = "{MATRICULA_EXTERNA.mteCodEmpresa} = '" & HSIS.CodEmpresa & "' AND"
         End If
         If optOpc(1).Value Or optOpc(2).Value Then
-            Filtro = "{MATRICULA_EXTERNA.mteNroFilial} = " & CStr(iNroFilial) & " AND "
+            Filtro = Filtro & "{MATRICULA_EXTERNA.mteNroFilial} = " & CStr(iNroFilial) & " AND "
         End If
         If optOpc(2).Value Then
-            Filtro = "{PESSOA_FUNC.pfuCodLotacao} = '" & sLotac & "' AND "
+            Filtro = Filtro & "{PESSOA_FUNC.pfuCodLotacao} = '" & sLotac & "' AND "
         End If
 
         ' 9 stays in place when the split checkbox for the chosen level is not ticked.
