@@ -45,7 +45,7 @@ Public Class PerfilColaboradoresTests
         Next
     End Sub
 
-    ''' <summary>The report output as (name, value) pairs of its FORMULA lines, its SELECAO and its rows' person codes.</summary>
+    ''' <summary>The lines of the report output; Formula reads a formula's value, Pessoas the rows' person codes.</summary>
     Private Function Relatorio() As String()
         Return IO.File.ReadAllLines(IO.Path.Combine(Saida, "raprff.txt"))
     End Function
@@ -104,5 +104,25 @@ Public Class PerfilColaboradoresTests
         r = Relatorio()
         Assert.Equal({"9101"}, Pessoas(r))
         Assert.Equal("4", Formula(r, "TpRes"))
+    End Sub
+
+    <Fact>
+    Public Sub Imprime_Criticas_DataLotacaoSubdivisaoETipos()
+        Dim t = AbreTela()
+        t.CRTBAR1.Clica("IMPRIME")
+        t.txeDataInicial.Text = "01012026"
+        t.txeDataFinal.Text = "31022026"
+        t.CRTBAR1.Clica("IMPRIME")
+        t.txeDataFinal.Text = "30112026"
+        t.optOpc(2).Value = True
+        t.CRTBAR1.Clica("IMPRIME")
+        t.optOpc(0).Value = True
+        Escolhe(t, 2, "1")
+        Escolhe(t, 2, Nothing)
+        t.CRTBAR1.Clica("IMPRIME")
+        t.opEstrLot(0).Value = True
+        t.CRTBAR1.Clica("IMPRIME")
+        Assert.Equal({CR77Lib.oErr.CR_TextoMsg(22), CR77Lib.oErr.CR_TextoMsg(22), "Informe a Lotação!", CR77Lib.oErr.CR_TextoMsg(449), CR77Lib.oErr.CR_TextoMsg(264)}, Sessao.Mensagens.ToArray())
+        Assert.False(IO.Directory.Exists(Saida))
     End Sub
 End Class
