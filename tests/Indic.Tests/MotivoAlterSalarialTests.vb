@@ -25,19 +25,17 @@ Public Class MotivoAlterSalarialTests
     ''' <summary>Opens the screen from the menu on two branches, two reasons and four people's salary changes.</summary>
     Private Function AbreTela() As f77MotivoAlterSalarial
         Sessao.Conecta()
-        For Each t In {"RGL_HISTORICO_SALARIAL WHERE CodPessoa", "MATRICULA_EXTERNA WHERE mteCodPessoa", "PESSOA_PESS WHERE pesCodPessoa", "PESSOA_FUNC WHERE pfuCodPessoa", "PESSOA_FIS_FUNC WHERE pffCodPessoa"}
-            Sessao.Executa("DELETE FROM " & t & " BETWEEN 9001 AND 9004")
-        Next
+        Sessao.Limpa("RGL_HISTORICO_SALARIAL", "MATRICULA_EXTERNA", "PESSOA_PESS", "PESSOA_FUNC", "PESSOA_FIS_FUNC")
         Sessao.Executa("REPLACE INTO FILIAL VALUES ('001', 1, 'Matriz', 0), ('001', 2, 'Sul', 0)")
         Sessao.Executa("REPLACE INTO TIPO_ALTERACAO_SALARIAL VALUES ('01', 'Promoção'), ('02', 'Mérito')")
         For Each p In {"9001, 1, '2010-05-01'", "9002, 2, '2010-05-01'", "9003, 1, '2010-05-01'", "9004, 1, '2024-02-01'"}
             Dim v = p.Split(","c)
-            Sessao.Executa("INSERT INTO MATRICULA_EXTERNA VALUES ('001'," & v(0) & "," & v(1) & "," & v(0) & ", 0, '1')")
-            Sessao.Executa("INSERT INTO PESSOA_PESS VALUES (" & v(0) & ", '1', 'Pessoa " & v(0) & "'," & v(1) & "," & v(0) & ")")
-            Sessao.Executa("INSERT INTO PESSOA_FUNC VALUES (" & v(0) & ", 'ADM', 1," & v(2) & ")")
+            Sessao.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteNroMatrExterno, mteCandidato, mteUltSituacao) VALUES ('001'," & v(0) & "," & v(1) & "," & v(0) & ", 0, '1')")
+            Sessao.Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesNomeExtenso, pesNroFilial, pesMatrExterna) VALUES (" & v(0) & ", '1', 'Pessoa " & v(0) & "'," & v(1) & "," & v(0) & ")")
+            Sessao.Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuCodGRPS, pfuDtInicioContrato) VALUES (" & v(0) & ", 'ADM', 1," & v(2) & ")")
             Sessao.Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo) VALUES (" & v(0) & ", 'AN')")
         Next
-        Sessao.Executa("INSERT INTO RGL_HISTORICO_SALARIAL VALUES (9001, '01', '2024-03-10'), (9001, '02', '2024-05-10')," &
+        Sessao.Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, codMotivo, DataAlteracao) VALUES (9001, '01', '2024-03-10'), (9001, '02', '2024-05-10')," &
                        " (9002, '01', '2024-04-01'), (9003, '01', '2023-01-01'), (9004, '01', '2024-06-01')")
         Dim mdi = Sessao.AbreMDI()
         mdi.mnuIndicOpc(10).PerformClick()

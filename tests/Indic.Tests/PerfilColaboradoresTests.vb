@@ -25,7 +25,7 @@ Public Class PerfilColaboradoresTests
         Sessao.Executa("REPLACE INTO ESTRUTURA_LOTACAO VALUES (1, 'Diretoria', 2), (2, 'Departamento', 3)")
         Sessao.Executa("REPLACE INTO EMPRESA_DESCRITOR VALUES ('001', '001')")
         Sessao.Executa("REPLACE INTO CES_CARGO VALUES ('001', 'ANL', 'Analista', 0)")
-        Sessao.Executa("DELETE FROM MATRICULA_EXTERNA WHERE mteCodPessoa BETWEEN 9100 AND 9199")
+        Sessao.Limpa("MATRICULA_EXTERNA", "PESSOA_PESS", "PESSOA_FUNC", "PESSOA_FIS_FUNC")
         ' Person, company, branch, type, lotação.
         For Each p In {"9101,'001',2,'E','01001'", "9102,'001',2,'D','01002'", "9103,'001',2,'T','01001'", "9104,'001',1,'E','01001'", "9105,'002',2,'E','01001'"}
             Dim v = p.Split(","c)

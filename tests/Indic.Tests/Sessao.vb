@@ -99,6 +99,13 @@ Friend Module Sessao
         Return mdi.MdiChildren.OfType(Of T)().Single()
     End Function
 
+    ''' <summary>Empties the tables a test seeds, so that it sees only its own rows.</summary>
+    Public Sub Limpa(ParamArray tabelas As String())
+        For Each t In tabelas
+            Executa("DELETE FROM " & t)
+        Next
+    End Sub
+
     ''' <summary>Runs SQL on the session's connection (test data).</summary>
     Public Sub Executa(sql As String)
         CR77LibLogin.HSIS.BDConexao.Execute(sql)
