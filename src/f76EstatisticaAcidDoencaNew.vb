@@ -11,7 +11,6 @@ Friend Class f76EstatisticaAcidDoencaNew
   Dim oGrfAf As New o76GrafAfastamento
   Dim dset As ADODB.Recordset
 
-  Dim DescrTpPes As String = ""
   Dim sLotac As String = ""
 
   ''' <summary>
@@ -61,6 +60,7 @@ Friend Class f76EstatisticaAcidDoencaNew
   Private Sub sImprime()
     Dim itm As Short
     Dim SRec As String = ""
+    Dim DescrTpPes As String = ""
     Dim sTpPess As String = ""
     Dim sql As String = ""
     Dim vtValores As New List(Of Object)
@@ -73,7 +73,6 @@ Friend Class f76EstatisticaAcidDoencaNew
     ' vtValores takes the query's values in the order of its "?": company first, person types later.
     vtValores.Add(CR77LibLogin.HSIS.CodEmpresa)
     Dim vtTpPess As New List(Of Object)
-    DescrTpPes = ""
     For itm = 0 To lstTpPes.ListCount - 1
       If lstTpPes.Selected(itm) Then
         SRec = lstTpPes.List(itm)
