@@ -369,12 +369,17 @@ CREATE TABLE TRN_CURSO (
 );
 
 CREATE TABLE TRN_EVENTO (
+  eveCodEvento INT NOT NULL,
+  eveCodEmpresa VARCHAR(3),
+  eveCodCurso VARCHAR(10),
   eveDataInicio DATETIME,
-  eveDataTermino DATETIME
+  eveDataTermino DATETIME,
+  PRIMARY KEY (eveCodEvento)
 );
 
 CREATE TABLE CRL_TREINAMENTO (
   CodPessoa INT,
+  CodEvento INT,
   Situacao SMALLINT
 );
 
