@@ -4,6 +4,15 @@ Imports System.Windows.Forms
 
 Namespace VBLibrary
 
+    ''' <summary>Twips, the unit of the VB6 Line and Shape coordinates, to pixels (15 to a pixel).</summary>
+    Friend Module Twips
+        Friend Const TwipsPorPixel As Integer = 15
+
+        Friend Function Pixels(valor As Single) As Integer
+            Return CInt(valor / TwipsPorPixel)
+        End Function
+    End Module
+
     Friend Module FocusHelper
         ''' <summary>VB6 SetFocus: focuses the control (and selects its tab page when it lies on one).</summary>
         Friend Sub SetFocus(c As Control)
@@ -302,7 +311,10 @@ Namespace VBLibrary
         End Sub
     End Class
 
-    ''' <summary>A VB6 Line control: draws a line from (X1,Y1) to (X2,Y2) on its container.</summary>
+    ''' <summary>
+    ''' A VB6 Line control: draws a line from (X1,Y1) to (X2,Y2), in twips as the designers give them,
+    ''' on its container, beneath the container's other controls as VB6 draws it.
+    ''' </summary>
     Public Class VB6Line
         Inherits Control
         Implements ISupportInitialize
@@ -328,17 +340,21 @@ Namespace VBLibrary
         End Sub
 
         Private Sub EndInit6() Implements ISupportInitialize.EndInit
-            SetBounds(CInt(Math.Min(X1, X2)), CInt(Math.Min(Y1, Y2)), CInt(Math.Abs(X2 - X1)) + 1, CInt(Math.Abs(Y2 - Y1)) + 1)
+            SetBounds(Pixels(Math.Min(X1, X2)), Pixels(Math.Min(Y1, Y2)), Pixels(Math.Abs(X2 - X1)) + 1, Pixels(Math.Abs(Y2 - Y1)) + 1)
+            SendToBack()
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Using pen As New System.Drawing.Pen(BorderColor)
-                e.Graphics.DrawLine(pen, X1 - Left, Y1 - Top, X2 - Left, Y2 - Top)
+                e.Graphics.DrawLine(pen, Pixels(X1) - Left, Pixels(Y1) - Top, Pixels(X2) - Left, Pixels(Y2) - Top)
             End Using
         End Sub
     End Class
 
-    ''' <summary>A VB6 Shape control: a rectangle outline.</summary>
+    ''' <summary>
+    ''' A VB6 Shape control: a rectangle outline. Left, Top, Width and Height are in twips, as the
+    ''' designers give them; it lies beneath its container's other controls, as VB6 draws it.
+    ''' </summary>
     Public Class VB6Shape
         Inherits Control
         Implements ISupportInitialize
@@ -346,6 +362,42 @@ Namespace VBLibrary
         Public Property Name6 As String
         Public Property ParentForm As VB6Form
         Public Property BorderColor As System.Drawing.Color = System.Drawing.Color.Black
+
+        Public Shadows Property Left As Single
+            Get
+                Return MyBase.Left * TwipsPorPixel
+            End Get
+            Set(value As Single)
+                MyBase.Left = Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Top As Single
+            Get
+                Return MyBase.Top * TwipsPorPixel
+            End Get
+            Set(value As Single)
+                MyBase.Top = Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Width As Single
+            Get
+                Return MyBase.Width * TwipsPorPixel
+            End Get
+            Set(value As Single)
+                MyBase.Width = Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Height As Single
+            Get
+                Return MyBase.Height * TwipsPorPixel
+            End Get
+            Set(value As Single)
+                MyBase.Height = Pixels(value)
+            End Set
+        End Property
 
         Public Property Container As Control
             Get
@@ -360,11 +412,12 @@ Namespace VBLibrary
         End Sub
 
         Private Sub EndInit6() Implements ISupportInitialize.EndInit
+            SendToBack()
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Using pen As New System.Drawing.Pen(BorderColor)
-                e.Graphics.DrawRectangle(pen, 0, 0, Width - 1, Height - 1)
+                e.Graphics.DrawRectangle(pen, 0, 0, MyBase.Width - 1, MyBase.Height - 1)
             End Using
         End Sub
     End Class
