@@ -381,10 +381,16 @@ CREATE TABLE TIPBENEF (
   PRIMARY KEY (cadCodDetAssunto)
 );
 
+-- (depCodPessoa: the employee, PESSOA_PESS.pesCodPessoa; depIdFalecimento 1 = deceased)
 CREATE TABLE DEPENDENTE (
+  depCodPessoa INT NOT NULL,
+  depNroDependente SMALLINT NOT NULL,
+  depNome VARCHAR(100),
+  depDtNascimento DATETIME,
   depTipoDepend VARCHAR(2),
   depTipoBeneficiario VARCHAR(5),
-  depIdFalecimento SMALLINT
+  depIdFalecimento SMALLINT,
+  PRIMARY KEY (depCodPessoa, depNroDependente)
 );
 
 -- oPessCandidato.RemoveCandidato: other per-person tables it deletes from
