@@ -164,11 +164,11 @@ Partial Friend Class f76DepRelPerfilEstatistico
 
 
 		If optOpc(1).Value = True Or optOpc(2).Value = True Then
-			sLotacao = "{MATRICULA_EXTERNA.mteNroFilial} = " & iNroFilial & " AND "
+			sLotacao = sLotacao & "{MATRICULA_EXTERNA.mteNroFilial} = " & iNroFilial & " AND "
 		End If
 
 		If optOpc(2).Value = True Then
-			sLotacao = "{PESSOA_FUNC.pfuCodLotacao} = '" & sLotac & "' AND "
+			sLotacao = sLotacao & "{PESSOA_FUNC.pfuCodLotacao} = '" & sLotac & "' AND "
 		End If
 
 		If oModObj.CR_f77ExisteColunaTabela("DEPENDENTE", "depIdFalecimento") Then
