@@ -62,6 +62,7 @@ CREATE TABLE PESSOA_FIS_FUNC (
 CREATE TABLE PESSOA_FISICA (
   pfiCodPessoa INT NOT NULL,
   pfiPISNumeroDigito VARCHAR(11),
+  pfiGrauInstrucao VARCHAR(5),
   PRIMARY KEY (pfiCodPessoa)
 );
 
