@@ -437,8 +437,14 @@ CREATE TABLE PESSOA_FOTO1 (
   pesCodPessoa INT
 );
 
+-- f76EstatisMedic (Perfil Saúde) counts these exams by type and result. Type: 'A' admissional,
+-- 'P' periódico, 'R' retorno ao trabalho, 'M' mudança de função, 'D' demissional; result: 'A' apto,
+-- 'I' inapto.
 CREATE TABLE EXAME_MEDICO_PESSOA (
-  expCodPessoa INT
+  expCodPessoa INT,
+  expDataExame DATETIME,
+  expTipoExame CHAR(1),
+  expResultado CHAR(1)
 );
 
 CREATE TABLE SAU_EXAME_AUDIOMETRICO (
