@@ -31,16 +31,16 @@ Public Class MovimentacaoTests
     Private Sub Semeia(pessoas As String()(), movimentos As String()())
         Sessao.Conecta()
         Limpa()
-        Sessao.Executa("INSERT INTO TIPO_PESSOA VALUES ('MV', 'Movimentação', 1, 1)")
+        Sessao.Executa("INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppTipoFisJur, tppPesFisCadastro) VALUES ('MV', 'Movimentação', 1, 1)")
         For Each p In pessoas
-            Sessao.Executa($"INSERT INTO PESSOA_PESS VALUES ({p(0)}, 'MV', 'Pessoa {p(0)}', {p(1)}, {p(0)})")
-            Sessao.Executa($"INSERT INTO PESSOA_FUNC VALUES ({p(0)}, '0101', NULL, '{p(2)}')")
+            Sessao.Executa($"INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesNomeExtenso, pesNroFilial, pesMatrExterna) VALUES ({p(0)}, 'MV', 'Pessoa {p(0)}', {p(1)}, {p(0)})")
+            Sessao.Executa($"INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuCodGRPS, pfuDtInicioContrato) VALUES ({p(0)}, '0101', NULL, '{p(2)}')")
             Sessao.Executa($"INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffDtRescisao, pffCAGEDCausaResc, pffCAGEDTpAdmissao) VALUES ({p(0)}, {p(4)}, {p(5)}, {p(3)})")
-            Sessao.Executa($"INSERT INTO PESSOA_FISICA VALUES ({p(0)}, '1')")
-            Sessao.Executa($"INSERT INTO MATRICULA_EXTERNA VALUES ('001', {p(0)}, {p(1)}, {p(0)}, 0, NULL)")
+            Sessao.Executa($"INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiPISNumeroDigito) VALUES ({p(0)}, '1')")
+            Sessao.Executa($"INSERT INTO MATRICULA_EXTERNA (mteCodEmpresa, mteCodPessoa, mteNroFilial, mteNroMatrExterno, mteCandidato, mteUltSituacao) VALUES ('001', {p(0)}, {p(1)}, {p(0)}, 0, NULL)")
         Next
         For Each m In movimentos
-            Sessao.Executa($"INSERT INTO HIST_MOVIMENTACAO VALUES ({m(0)}, '001', {m(1)}, {m(0)}, '{m(2)}', '{m(3)}', '{m(4)}', {If(m.Length > 5, $"'{m(5)}'", "NULL")})")
+            Sessao.Executa($"INSERT INTO HIST_MOVIMENTACAO (hmvCodPessoa, hmvCodEmpresa, hmvNroFilial, hmvNroMatrExterno, hmvDataMovimentacao, hmvTipoMovimentacao, hmvCodMovimCAGED, hmvCodLotacao) VALUES ({m(0)}, '001', {m(1)}, {m(0)}, '{m(2)}', '{m(3)}', '{m(4)}', {If(m.Length > 5, $"'{m(5)}'", "NULL")})")
         Next
     End Sub
 
