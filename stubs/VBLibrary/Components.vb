@@ -202,9 +202,9 @@ Namespace VBLibrary
             End Get
         End Property
 
-        Private Sub mStrip_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mStrip.ItemClicked
-            If TypeOf e.ClickedItem Is ToolStripSeparator Then Return
-            RaiseEvent ButtonClick(New VB6Button(e.ClickedItem))
+        Private Sub mStrip_ItemAdded(sender As Object, e As ToolStripItemEventArgs) Handles mStrip.ItemAdded
+            If TypeOf e.Item Is ToolStripSeparator Then Return
+            AddHandler e.Item.Click, Sub(s, a) RaiseEvent ButtonClick(New VB6Button(DirectCast(s, ToolStripItem)))
         End Sub
     End Class
 

@@ -14,6 +14,9 @@ Public Module VisualBasic6_Support
     <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
     Public Sub EnsureVB6LibraryInitialization()
         If mPrograma Is Nothing Then mPrograma = Reflection.Assembly.GetCallingAssembly()
+        ' As on Windows, programs started by name are looked for in the program's folder first.
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        If Not ("" & path).StartsWith(App6.Path) Then Environment.SetEnvironmentVariable("PATH", App6.Path & IO.Path.PathSeparator & path)
         Dim pt As New CultureInfo("pt-BR")
         Threading.Thread.CurrentThread.CurrentCulture = pt
         Threading.Thread.CurrentThread.CurrentUICulture = pt
@@ -46,7 +49,7 @@ Public Module VisualBasic6_Support
 
         Public ReadOnly Property Path As String
             Get
-                Return AppDomain.CurrentDomain.BaseDirectory
+                Return IO.Path.GetDirectoryName(New Uri(Programa.CodeBase).LocalPath)
             End Get
         End Property
 
