@@ -1175,7 +1175,7 @@ Trata_Erro:
             ' Option 0 is the one disabled for restricted users in Form_Load.
             If optTipQbr(0).Value Then
                 .SetFormula("NomEmpr = " & "'" & "Todas as Empresas" & "'", 5)
-                .SetFormula("CodEmpresa = " & "'" & HSIS.CodEmpresa & "'", 5)
+                .SetFormula("CodEmpresa = " & "'" & HSIS.CodEmpresa & "'", 6)
             End If
 
             .ReportFileName = CR_f76MontaNomeExterno("resgfr_o.rpt", True, 0)
