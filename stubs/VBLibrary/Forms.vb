@@ -222,6 +222,15 @@ Namespace VBLibrary
         Public Sub New()
             IsMdiContainer = True
         End Sub
+
+        ''' <summary>VB6 MDIForm.ActiveForm: the active child form, Nothing when none is open.</summary>
+        Public Shadows ReadOnly Property ActiveForm As Form
+            Get
+                Dim f = ActiveMdiChild
+                If f Is Nothing Then f = MdiChildren.FirstOrDefault(Function(c) c.Visible)
+                Return f
+            End Get
+        End Property
     End Class
 
     ''' <summary>

@@ -68,6 +68,20 @@ Public Class MDIOutrosTests
     End Sub
 
     <Fact>
+    Public Sub ComTelaAberta_RecusaTrocarEmpresaEBloquear()
+        Dim mdi = Sessao.AbreMDI()
+        mdi.mnuIndicOpc(2).PerformClick()
+        mdi.mnuArqOpc(0).PerformClick()
+        mdi.mnuArqOpc(3).PerformClick()
+        Assert.Equal({CR77Lib.oErr.CR_TextoMsg(725), "Feche todas as telas para bloquear o Módulo!"}, Sessao.Mensagens.ToArray())
+        Assert.False(mdi.picSelEmp.Visible)
+        Assert.Equal("ATIVO", mdi.stBar.Panels(3).Text)
+        Sessao.Tela(Of f76GrafAfastamento)(mdi).CRTBAR1.Clica("SAI")
+        mdi.mnuArqOpc(0).PerformClick()
+        Assert.True(mdi.picSelEmp.Visible)
+    End Sub
+
+    <Fact>
     Public Sub Timer_NaoBloqueiaAntesDoLimite_BloqueiaEmHorarioRestritoAteUmLogin()
         Sessao.Conecta()
         Sessao.Executa("DELETE FROM SIS_USUARIO WHERE usuCodUsuario = 'BETO'")
