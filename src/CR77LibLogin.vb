@@ -74,13 +74,8 @@ Module CR77LibLogin
     ''' level's name and privilege (SIS_NIVEL).
     ''' </summary>
     Public Function fBuscaPerfil(ByVal pUsuario As String, ByVal pSenha As String) As CRLgnMgr80.CRPerfil
-        Dim cmd As New ADODB.Command
-        Dim rs As ADODB.Recordset
-        cmd.ActiveConnection = HSIS.BDConexao
-        cmd.CommandText = "SELECT usuCodUsuario, usuSenha, usuNivel, nivNome, nivPrivilegio FROM SIS_USUARIO" &
-                          " LEFT JOIN SIS_NIVEL ON nivNivel = usuNivel WHERE usuCodUsuario = ?"
-        cmd.Parameters.Append(cmd.CreateParameter("usuario", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 30, UCase(Trim(pUsuario))))
-        rs = cmd.Execute()
+        Dim rs As ADODB.Recordset = CR77Lib.fConsulta("SELECT usuCodUsuario, usuSenha, usuNivel, nivNome, nivPrivilegio FROM SIS_USUARIO" &
+                                                      " LEFT JOIN SIS_NIVEL ON nivNivel = usuNivel WHERE usuCodUsuario = ?", UCase(Trim(pUsuario)))
         If rs.EOF Then Return Nothing
         If CStr(rs.Fields("usuSenha").Value) <> fHashSenha(pSenha) Then Return Nothing
         Dim oPerfil As New CRLgnMgr80.CRPerfil

@@ -83,13 +83,9 @@ Namespace Global.CROpcMgr80
 
         ''' <summary>Loads the module's options ("group.option" to value); False when they cannot be read.</summary>
         Public Function CR_Inicializa() As Boolean
-            Dim cmd As New ADODB.Command
             Dim rs As ADODB.Recordset
             Try
-                cmd.ActiveConnection = CR_Conexao
-                cmd.CommandText = "SELECT opmGrupo, opmOpcao, opmValor FROM SIS_OPCAO_MODULO WHERE opmNroModulo = ?"
-                cmd.Parameters.Append(cmd.CreateParameter("modulo", ADODB.DataTypeEnum.adSmallInt, ADODB.ParameterDirectionEnum.adParamInput, 0, CR_NroModulo))
-                rs = cmd.Execute()
+                rs = CR77Lib.fConsultaEm(CR_Conexao, "SELECT opmGrupo, opmOpcao, opmValor FROM SIS_OPCAO_MODULO WHERE opmNroModulo = ?", CR_NroModulo)
                 Opcoes.Clear()
                 Do While Not rs.EOF
                     Opcoes(rs.Fields("opmGrupo").Value & "." & rs.Fields("opmOpcao").Value) = rs.Fields("opmValor").Value & ""

@@ -156,7 +156,6 @@ Namespace Global.CRSelFilial80
         ''' entry (the prompt, TODAS or the first branch), which raises Resposta.
         ''' </summary>
         Public Sub CR_Carrega()
-            Dim cmd As ADODB.Command
             Dim rs As ADODB.Recordset
             mCarregando = True
             Try
@@ -174,13 +173,9 @@ Namespace Global.CRSelFilial80
                     cboFilial.AddItem(TEXTO_TODAS)
                     cboFilial.ItemData(cboFilial.NewIndex) = 0
                 End If
-                cmd = New ADODB.Command
-                cmd.ActiveConnection = mConexao
-                cmd.CommandText = "SELECT filNroFilial, filNomeFilial FROM FILIAL" &
-                                  " WHERE filCodEmpresa = ? AND (filHabilitado = 0 OR filHabilitado IS NULL)" &
-                                  " ORDER BY filNroFilial"
-                cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, mCodEmpresa))
-                rs = cmd.Execute()
+                rs = CR77Lib.fConsultaEm(mConexao, "SELECT filNroFilial, filNomeFilial FROM FILIAL" &
+                                         " WHERE filCodEmpresa = ? AND (filHabilitado = 0 OR filHabilitado IS NULL)" &
+                                         " ORDER BY filNroFilial", mCodEmpresa)
                 Do While Not rs.EOF
                     cboFilial.AddItem(Format(CInt(rs.Fields("filNroFilial").Value), "000") & " - " & Trim(rs.Fields("filNomeFilial").Value & ""))
                     cboFilial.ItemData(cboFilial.NewIndex) = CInt(rs.Fields("filNroFilial").Value)

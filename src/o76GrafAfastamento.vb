@@ -108,10 +108,10 @@ Friend Class o76GrafAfastamento
 
         If Modo = -1 Then
             sSql = "DELETE FROM RGL_GRAF_AFASTAMENTO WHERE NroEstacao = ? AND CodRelatorio = ?"
-            fExecuta(sSql, fEstacao(), CodRelatorio & "")
+            CR77Lib.fConsultaEm(mvarCn, sSql, fEstacao(), CodRelatorio & "")
         Else
             sSql = "DELETE FROM RGL_GRAF_AFASTAMENTO WHERE NroEstacao = ? AND CodEmpresa = ? AND CodRelatorio = ?"
-            fExecuta(sSql, fEstacao(), CodEmpresa & "", CodRelatorio & "")
+            CR77Lib.fConsultaEm(mvarCn, sSql, fEstacao(), CodEmpresa & "", CodRelatorio & "")
         End If
 
         If bTrans Then
@@ -158,7 +158,7 @@ Trata_Erro:
             sSql = sSql & " FOR UPDATE"
         End If
 
-        rs = fExecuta(sSql, fValoresChave())
+        rs = CR77Lib.fConsultaEm(mvarCn, sSql, fValoresChave())
 
         If rs.EOF Then
             BuscaChave = False
@@ -250,7 +250,7 @@ Trata_Erro:
             bTrans = True
         End If
 
-        fExecuta(sSql, aValores.ToArray())
+        CR77Lib.fConsultaEm(mvarCn, sSql, aValores.ToArray())
 
         If bTrans Then
             mvarCn.CommitTrans()
@@ -294,18 +294,6 @@ Trata_Erro:
             Return False
         End If
         Return True
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
     ''' <summary>Rolls back the transaction opened by a failed call; a failure here is ignored.</summary>

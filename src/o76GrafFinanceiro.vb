@@ -107,10 +107,10 @@ Friend Class o76GrafFinanceiro
 
         If Modo = -1 Then
             sSql = "DELETE FROM GRAF_FINANCEIRO WHERE NroEstacao = ? AND CodRelatorio = ?"
-            fExecuta(sSql, fEstacao(), CodRelatorio & "")
+            CR77Lib.fConsultaEm(mvarCn, sSql, fEstacao(), CodRelatorio & "")
         Else
             sSql = "DELETE FROM GRAF_FINANCEIRO WHERE NroEstacao = ? AND CodEmpresa = ? AND CodRelatorio = ?"
-            fExecuta(sSql, fEstacao(), CodEmpresa & "", CodRelatorio & "")
+            CR77Lib.fConsultaEm(mvarCn, sSql, fEstacao(), CodEmpresa & "", CodRelatorio & "")
         End If
 
         If bTrans Then
@@ -215,7 +215,7 @@ Trata_Erro:
                 sSql = sSql & sLinha
                 aValores.AddRange(mvarPendentes(i))
             Next
-            fExecuta(sSql, aValores.ToArray())
+            CR77Lib.fConsultaEm(mvarCn, sSql, aValores.ToArray())
             mvarPendentes.RemoveRange(0, iQtd)
         Loop
     End Sub
@@ -250,18 +250,6 @@ Trata_Erro:
             Return False
         End If
         Return True
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
     ''' <summary>Rolls back the transaction opened by a failed call; a failure here is ignored.</summary>

@@ -75,11 +75,11 @@ Friend Class o76GrafMovTrab
         End If
 
         If Not fTemEstacao() Then
-            fExecuta("DELETE FROM RGL_GRAF_MOV_TRAB WHERE CodEmpresa = ?", CodEmpresa & "")
+            CR77Lib.fConsultaEm(mvarCn, "DELETE FROM RGL_GRAF_MOV_TRAB WHERE CodEmpresa = ?", CodEmpresa & "")
         ElseIf Modo = -1 Then
-            fExecuta("DELETE FROM RGL_GRAF_MOV_TRAB WHERE NroEstacao = ?", fEstacao())
+            CR77Lib.fConsultaEm(mvarCn, "DELETE FROM RGL_GRAF_MOV_TRAB WHERE NroEstacao = ?", fEstacao())
         Else
-            fExecuta("DELETE FROM RGL_GRAF_MOV_TRAB WHERE CodEmpresa = ? AND NroEstacao = ?", CodEmpresa & "", fEstacao())
+            CR77Lib.fConsultaEm(mvarCn, "DELETE FROM RGL_GRAF_MOV_TRAB WHERE CodEmpresa = ? AND NroEstacao = ?", CodEmpresa & "", fEstacao())
         End If
 
         If bTrans Then
@@ -157,7 +157,7 @@ Trata_Erro:
             bTrans = True
         End If
 
-        fExecuta(sSql, aValores.ToArray())
+        CR77Lib.fConsultaEm(mvarCn, sSql, aValores.ToArray())
 
         If bTrans Then
             mvarCn.CommitTrans()
@@ -209,18 +209,6 @@ Trata_Erro:
             Return False
         End If
         Return True
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
     ''' <summary>Rolls back the transaction opened by a failed call; a failure here is ignored.</summary>

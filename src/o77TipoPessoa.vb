@@ -112,10 +112,10 @@ Friend Class o77TipoPessoa
         sSql = "SELECT tppCodTipoPessoa, tppDenominacao, tppTipoFisJur, tppPesFisCadastro FROM TIPO_PESSOA"
         If mvarTotalSet Then
             sSql = sSql & " ORDER BY tppCodTipoPessoa"
-            mvarDset = fExecuta(sSql)
+            mvarDset = CR77Lib.fConsultaEm(mvarCn, sSql)
         Else
             sSql = sSql & " WHERE tppCodTipoPessoa = ?"
-            mvarDset = fExecuta(sSql, mtppCodTipoPessoa & "")
+            mvarDset = CR77Lib.fConsultaEm(mvarCn, sSql, mtppCodTipoPessoa & "")
         End If
 
         ' An empty result leaves the properties as they were.
@@ -202,18 +202,6 @@ Trata_Erro:
     Private Shared Function fInteiro(ByVal pValor As Object) As Short
         If IsDBNull(pValor) OrElse pValor Is Nothing Then Return 0
         Return CShort(pValor)
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
 End Class

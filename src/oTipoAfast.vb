@@ -90,10 +90,10 @@ Friend Class oTipoAfast
         sSql = "SELECT tafTipoAfastamento, tafDenominacao FROM TIPO_AFASTAMENTO"
         If mvarTotalSet Then
             sSql = sSql & " ORDER BY tafTipoAfastamento"
-            mvarDset = fExecuta(sSql)
+            mvarDset = CR77Lib.fConsultaEm(mvarCn, sSql)
         Else
             sSql = sSql & " WHERE tafTipoAfastamento = ?"
-            mvarDset = fExecuta(sSql, mtafTipoAfastamento & "")
+            mvarDset = CR77Lib.fConsultaEm(mvarCn, sSql, mtafTipoAfastamento & "")
         End If
 
         ' An empty result leaves the properties as they were.
@@ -171,18 +171,6 @@ Trata_Erro:
     Private Shared Function fTexto(ByVal pValor As Object) As String
         If IsDBNull(pValor) OrElse pValor Is Nothing Then Return ""
         Return CStr(pValor)
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
 End Class

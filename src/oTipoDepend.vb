@@ -91,10 +91,10 @@ Friend Class oTipoDepend
         sSql = "SELECT tdpTipoDepend, tdpDescTpDepend FROM TIPO_DEPENDENTE"
         If mvarTotalSet Then
             sSql = sSql & " ORDER BY tdpTipoDepend"
-            mvarDset = fExecuta(sSql)
+            mvarDset = CR77Lib.fConsultaEm(mvarCn, sSql)
         Else
             sSql = sSql & " WHERE tdpTipoDepend = ?"
-            mvarDset = fExecuta(sSql, mtdpTipoDepend & "")
+            mvarDset = CR77Lib.fConsultaEm(mvarCn, sSql, mtdpTipoDepend & "")
         End If
 
         ' An empty result leaves the properties as they were.
@@ -172,18 +172,6 @@ Trata_Erro:
     Private Shared Function fTexto(ByVal pValor As Object) As String
         If IsDBNull(pValor) OrElse pValor Is Nothing Then Return ""
         Return CStr(pValor)
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
 End Class

@@ -91,9 +91,14 @@ Namespace Global.CR77Lib
 
         ''' <summary>Runs a query whose values are passed as parameters (? in the text, in order).</summary>
         Public Function fConsulta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
+            Return fConsultaEm(CR77LibLogin.HSIS.BDConexao, pSql, pValores)
+        End Function
+
+        ''' <summary>Runs a query on the given connection, its values passed as parameters (? in the text, in order).</summary>
+        Public Function fConsultaEm(ByVal pConexao As ADODB.Connection, ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
             Dim cmd As New ADODB.Command
             Dim v As Object
-            cmd.ActiveConnection = CR77LibLogin.HSIS.BDConexao
+            cmd.ActiveConnection = pConexao
             cmd.CommandText = pSql
             For Each v In pValores
                 cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
