@@ -66,65 +66,6 @@ Friend Class f77GrafAbsenteismo
         Me.ObjectIsInitializing = False
     End Sub
 
-    '----------------------------------------------------------------------------
-    ' carrega os tipos de folha de pagamento da empresa
-    '----------------------------------------------------------------------------
-    Private Sub sCarregaTpFol(ByRef pLstTpFol As VBLibrary.VB6CheckedListBox)
-        On Error GoTo L1
-
-        '---------------------
-        Dim SQL As String = ""
-        Dim RD As ADODB.Recordset
-        '---------------------
-
-        '-----------------------------------------
-        Dim bIsUsrGlobal As Boolean
-        Dim iGlobal As Short
-        '-----------------------------------------
-
-        ' verifica se eh usuario global
-        iGlobal = CR77Lib.oFAD.CR_fGetOpcaoModulo(6, 10, CR77Lib.I_sArgRet)
-        ' Only global users, marked by option value "1", have each payroll type checked against
-        ' their profile. Other users see every type of the company.
-        If Trim(CR77Lib.I_sArgRet) = "1" Then
-            bIsUsrGlobal = True
-        Else
-            bIsUsrGlobal = False
-        End If
-
-        SQL = "SELECT tflCodFolha,tflDenominRotina "
-        SQL = SQL & " FROM TIPOFOLHA" & " WHERE tflCodEmpresa = '" & CR77Lib.P_EmpTpFolha & "'"
-        SQL = SQL & " ORDER BY tflCodFolha"
-
-
-        RD = CR77LibLogin.HSIS.BDConexao.Execute(SQL, , 0)
-        If Not RD.EOF Then
-            While Not RD.EOF
-                ' se eh usuario global
-                If bIsUsrGlobal Then
-                    ' verifica perfil para o tipo de folha
-                    If CR77Lib.oModObj.CR_f76VerifPerfilFolha(RD.Fields("tflCodFolha").Value) Then
-                        ' cod tipo de folha
-                        pLstTpFol.AddItem(VBLibrary.VB6Methods.Format6(RD.Fields("tflCodFolha").Value, "00\.00", 0, 0) & " - " & RD.Fields("tflDenominRotina").Value, -1)
-                    End If
-                Else
-                    pLstTpFol.AddItem(VBLibrary.VB6Methods.Format6(RD.Fields("tflCodFolha").Value, "00\.00", 0, 0) & " - " & RD.Fields("tflDenominRotina").Value, -1)
-                End If
-                RD.MoveNext()
-            End While
-        End If
-
-    ' After an error the list keeps whatever was added before it.
-    L0:
-        RD = Nothing
-        Exit Sub
-
-    L1:
-        CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carga Cód. Folhas")
-        Resume L0
-
-    End Sub
-
     Private Sub cmdDesmTodos_Click() Handles cmdDesmTodos.Click
         For I_Index As Short = 0 To Me.lstTpFol.ListCount - 1
             Me.lstTpFol.Selected(I_Index) = False
