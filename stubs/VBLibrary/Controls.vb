@@ -202,6 +202,11 @@ Namespace VBLibrary
         Private mClipMode As MSMask.ClipModeConstants
         Private mFormat As String = ""
 
+        ''' <summary>As the VB6 box, typing replaces the character under the cursor.</summary>
+        Public Sub New()
+            InsertKeyMode = InsertKeyMode.Overwrite
+        End Sub
+
         Public Property FormattedText As String
             Get
                 If Mask = "" Then Return Text
