@@ -44,7 +44,7 @@ Friend Class o77GrafHeadcount
 
         On Error GoTo Trata_Erro
 
-        fExecuta("DELETE FROM RGL_GRAF_HEADCOUNT WHERE NroEstacao = ? AND CodEmpresa = ?", NroEstacao, CodEmpresa & "")
+        CR77Lib.fConsultaEm(mvarCn, "DELETE FROM RGL_GRAF_HEADCOUNT WHERE NroEstacao = ? AND CodEmpresa = ?", NroEstacao, CodEmpresa & "")
 
         Exclui = True
         Exit Function
@@ -69,7 +69,7 @@ Trata_Erro:
 
         sSql = "INSERT INTO RGL_GRAF_HEADCOUNT (NroEstacao, CodEmpresa, Competencia, Headcount, Admitidos,"
         sSql = sSql & " Demitidos, Turnover) VALUES (?, ?, ?, ?, ?, ?, ?)"
-        fExecuta(sSql, NroEstacao, CodEmpresa & "", Competencia, Headcount, Admitidos, Demitidos, Turnover)
+        CR77Lib.fConsultaEm(mvarCn, sSql, NroEstacao, CodEmpresa & "", Competencia, Headcount, Admitidos, Demitidos, Turnover)
 
         Salva = True
         Exit Function
@@ -78,18 +78,6 @@ Trata_Erro:
         CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: Salva")
         Salva = False
 
-    End Function
-
-    ''' <summary>Runs pSql on this object's connection with its "?" bound, in order, to pValores.</summary>
-    Private Function fExecuta(ByVal pSql As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim v As Object
-        cmd.ActiveConnection = mvarCn
-        cmd.CommandText = pSql
-        For Each v In pValores
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, v))
-        Next
-        fExecuta = cmd.Execute()
     End Function
 
 End Class
