@@ -75,8 +75,7 @@ Namespace ReportEngine
 
     ''' <summary>Environment variable naming the folder that receives the output files.</summary>
     Public Const OutputFolderVariable As String = "INDIC_RELATORIO_SAIDA"
-    ''' <summary>Optional environment variable naming a folder searched for report files.</summary>
-    Public Const ReportFolderVariable As String = "INDIC_RELATORIOS"
+    ''' <summary>The report files' extension, added to a name given without one.</summary>
     Public Const ReportExtension As String = ".rpt"
 
     ''' <summary>
@@ -213,51 +212,13 @@ Namespace ReportEngine
 
     ''' <summary>
     ''' Finds the report file: the name as given (with "\" read as "/"), with ".rpt" added when it
-    ''' has no extension; failing that, its file name in the INDIC_RELATORIOS folder, then in
-    ''' Relatorios/ beside the program, then beside the program, ignoring case. Nothing when none.
+    ''' has no extension. Nothing when there is none.
     ''' </summary>
     Public Shared Function ResolveReportFile(name As String) As String
       If String.IsNullOrWhiteSpace(name) Then Return Nothing
-      Dim given As String = name.Trim()
-      Dim candidates As New List(Of String) From {given}
-      If Path.DirectorySeparatorChar <> "\"c Then candidates.Add(given.Replace("\"c, Path.DirectorySeparatorChar))
-      For Each c As String In candidates.ToArray()
-        If Path.GetExtension(c).Length = 0 Then candidates.Add(c & ReportExtension)
-      Next
-      For Each c As String In candidates
-        Try
-          If File.Exists(c) Then Return Path.GetFullPath(c)
-        Catch ex As ArgumentException
-        End Try
-      Next
-
-      Dim fileName As String = Path.GetFileName(given.Replace("\"c, "/"c).Replace("/"c, Path.DirectorySeparatorChar))
-      If fileName.Length = 0 Then Return Nothing
-      If Path.GetExtension(fileName).Length = 0 Then fileName &= ReportExtension
-      Dim folders As New List(Of String)
-      Dim fromEnv As String = Environment.GetEnvironmentVariable(ReportFolderVariable)
-      If Not String.IsNullOrEmpty(fromEnv) Then folders.Add(fromEnv)
-      Dim baseDir As String = AppDomain.CurrentDomain.BaseDirectory
-      folders.Add(Path.Combine(baseDir, "Relatorios"))
-      folders.Add(baseDir)
-      For Each folder As String In folders
-        Dim found As String = FindIgnoringCase(folder, fileName)
-        If found IsNot Nothing Then Return found
-      Next
-      Return Nothing
-    End Function
-
-    Private Shared Function FindIgnoringCase(folder As String, fileName As String) As String
-      Try
-        If Not Directory.Exists(folder) Then Return Nothing
-        Dim exact As String = Path.Combine(folder, fileName)
-        If File.Exists(exact) Then Return Path.GetFullPath(exact)
-        For Each f As String In Directory.GetFiles(folder)
-          If String.Equals(Path.GetFileName(f), fileName, StringComparison.OrdinalIgnoreCase) Then Return Path.GetFullPath(f)
-        Next
-      Catch ex As IOException
-      Catch ex As UnauthorizedAccessException
-      End Try
+      Dim given As String = name.Trim().Replace("\"c, Path.DirectorySeparatorChar)
+      If Path.GetExtension(given).Length = 0 Then given &= ReportExtension
+      If File.Exists(given) Then Return Path.GetFullPath(given)
       Return Nothing
     End Function
 
