@@ -406,4 +406,27 @@ Retorno:
 
     End Sub
 
+    ''' <summary>
+    ''' Fills a list with the person types of natural persons (PesFisCadastro 1) as
+    ''' "code-denomination", for the screens that select person types.
+    ''' </summary>
+    Public Sub sCarregaTpPess(ByVal pLstTpPess As Object)
+        Dim oTpPes As New o77TipoPessoa
+        CR77LibLogin.SetaConexao(oTpPes.BD)
+        On Error GoTo Trata_Erro
+        oTpPes.SetTotal = True
+        oTpPes.MontaSet()
+        Do While oTpPes.Retorno = 0
+            If oTpPes.PesFisCadastro = 1 Then
+                pLstTpPess.AddItem(oTpPes.CodTipoPessoa & "-" & oTpPes.Denominacao, -1)
+            End If
+            oTpPes.LeProximo()
+        Loop
+Sai_Funcao:
+        Exit Sub
+Trata_Erro:
+        CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Carga Tipos de Pessoa")
+        Resume Sai_Funcao
+    End Sub
+
 End Module

@@ -289,25 +289,6 @@ Trata_Erro:
     CR77Lib.I_ProcGeracaoAtivo = CR77Lib.I_ProcGeracaoAtivo + 1
   End Sub
 
-  Private Sub sCarregaTpPess(ByRef pLstTpPess As VBLibrary.VB6CheckedListBox)
-    Dim oTpPess As New o77TipoPessoa
-    CR77LibLogin.SetaConexao(oTpPess.BD)
-    'Cria o Set dos Tipos de Pessoa
-    On Error GoTo Err_Rtn
-    oTpPess.SetTotal = True
-    oTpPess.MontaSet()
-    While oTpPess.Retorno = 0
-      If oTpPess.PesFisCadastro = 1 Then
-        pLstTpPess.AddItem(oTpPess.CodTipoPessoa & "-" & oTpPess.Denominacao, -1)
-      End If
-      oTpPess.LeProximo()
-    End While
-Sai_Rtn:
-    Exit Sub
-Err_Rtn:
-    CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Tipos de Pessoa")
-    Resume Sai_Rtn
-  End Sub
 
   Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
     CR77Lib.I_ProcGeracaoAtivo = CR77Lib.I_ProcGeracaoAtivo - 1

@@ -258,25 +258,6 @@ Trata_Erro:
         I_ProcGeracaoAtivo = I_ProcGeracaoAtivo - 1
     End Sub
 
-    ''' <summary>Lists the person types whose PesFisCadastro is 1, as "code-name".</summary>
-    Private Sub sCarregaTpPess(ByRef pLstTpPess As VBLibrary.VB6CheckedListBox)
-        Dim oTpPes As New o77TipoPessoa
-        SetaConexao(oTpPes.BD)
-        On Error GoTo TrataErro
-        oTpPes.SetTotal = True
-        oTpPes.MontaSet()
-        Do While oTpPes.Retorno = 0
-            If oTpPes.PesFisCadastro = 1 Then
-                pLstTpPess.AddItem(oTpPes.CodTipoPessoa & "-" & oTpPes.Denominacao, -1)
-            End If
-            oTpPes.LeProximo()
-        Loop
-TrataErroL:
-        Exit Sub
-TrataErro:
-        oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Tipos de Pessoa")
-        Resume TrataErroL
-    End Sub
 
     ''' <summary>A narrower scope disables the wider breaks; the break falls back to lotação.</summary>
     Private Sub optOpc_Click(ByRef Index As Short)

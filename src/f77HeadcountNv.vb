@@ -312,30 +312,6 @@ Trata_Erro:
 		
 	End Sub
 	
-	''' <summary>Lists the person types whose PesFisCadastro is 1, as "code-denomination".</summary>
-	Private Sub sCarregaTpPess(ByRef pLstTpPess As VB6ListBox)
-		Dim oTpPes As New o77TipoPessoa
-		
-		CR77LibLogin.SetaConexao(oTpPes.BD)
-		
-		On Error GoTo Trata_Erro
-		
-		oTpPes.SetTotal = True
-		oTpPes.MontaSet()
-		Do While oTpPes.Retorno = 0
-			If oTpPes.PesFisCadastro = 1 Then
-				pLstTpPess.AddItem(oTpPes.CodTipoPessoa & "-" & oTpPes.Denominacao, -1)
-			End If
-			oTpPes.LeProximo()
-		Loop
-		
-Sai_Funcao: 
-		Exit Sub
-		
-Trata_Erro: 
-		CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, False, "Carga Tipos de Pessoa")
-		Resume Sai_Funcao
-	End Sub
 	
 	Private Sub PL1_Change(ByVal Indice As Short, ByVal Status As Boolean) Handles PL1.Change
 		
