@@ -429,4 +429,19 @@ Trata_Erro:
         Resume Sai_Funcao
     End Sub
 
+    ''' <summary>Opens the pick list pPL on the company's enabled lotações, as pick list pIndice.</summary>
+    Public Sub sAtivaListaLotacao(ByVal pPL As CRPLst80.PL, ByVal pIndice As Short)
+        pPL.DBClasse = CR77LibLogin.HSIS.BDClasse
+        CR77LibLogin.SetaConexao(pPL.DBConexao)
+        pPL.Tipo = CRPLst80.crEnumTipoPickList.CR_PL_LISTA_SIMPLES
+        pPL.Indice = pIndice
+        pPL.Titulo = "Lotação"
+        pPL.Campo1 = "lotCodLotacao"
+        pPL.Campo2 = "lotDenominacao"
+        pPL.Sql = "LOTACAO WHERE lotCodEmpresa='" & Replace(CR77Lib.P_EmpLotac, "'", "''") & "' AND lotHabilitado=0"
+        pPL.SqlOrdCod = "ORDER BY lotCodLotacao ASC"
+        pPL.SqlOrdAlfa = "ORDER BY lotDenominacao ASC"
+        pPL.Ativa()
+    End Sub
+
 End Module

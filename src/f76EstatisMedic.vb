@@ -239,17 +239,7 @@ Trata_Erro:
 
   ''' <summary>Index 1 picks the specific lotação.</summary>
   Private Sub cmdPlst_Click(ByRef Index As Short)
-    PL1.DBClasse = CR77LibLogin.HSIS.BDClasse
-    CR77LibLogin.SetaConexao(PL1.DBConexao)
-    PL1.Tipo = CRPLst80.crEnumTipoPickList.CR_PL_LISTA_SIMPLES
-    PL1.Indice = Index
-    PL1.Titulo = "Lotação"
-    PL1.Campo1 = "lotCodLotacao"
-    PL1.Campo2 = "lotDenominacao"
-    PL1.Sql = "LOTACAO WHERE lotCodEmpresa='" & Replace(CR77Lib.P_EmpLotac, "'", "''") & "' AND lotHabilitado=0"
-    PL1.SqlOrdCod = "ORDER BY lotCodLotacao ASC"
-    PL1.SqlOrdAlfa = "ORDER BY lotDenominacao ASC"
-    PL1.Ativa()
+    sAtivaListaLotacao(PL1, Index)
   End Sub
 
   Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado

@@ -203,19 +203,7 @@ ErrorHandler:
 
     ''' <summary>Index 1 picks the specific lotação.</summary>
     Private Sub cmdPlst_Click(ByRef Index As Short)
-        With PL1
-            .DBClasse = HSIS.BDClasse
-            SetaConexao(.DBConexao)
-            .Tipo = CRPLst80.crEnumTipoPickList.CR_PL_LISTA_SIMPLES
-            .Indice = Index
-            .Titulo = "Lotação"
-            .Campo1 = "lotCodLotacao"
-            .Campo2 = "lotDenominacao"
-            .Sql = "LOTACAO WHERE lotCodEmpresa='" & Replace(P_EmpLotac, "'", "''") & "' AND lotHabilitado=0"
-            .SqlOrdCod = "ORDER BY lotCodLotacao ASC"
-            .SqlOrdAlfa = "ORDER BY lotDenominacao ASC"
-            .Ativa()
-        End With
+        sAtivaListaLotacao(PL1, Index)
     End Sub
 
     Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports CRPLst80.My
 Imports VBLibrary
 Imports VBLibrary.VB6Methods
 
@@ -233,23 +232,8 @@ Trata_Erro:
 	End Sub
 	
 	Private Sub cmdPlst_Click(ByRef Index As Short)
-		
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
-		
-		PL1.DBClasse = CR77LibLogin.HSIS.BDClasse
-		CR77LibLogin.SetaConexao(PL1.DBConexao)
-		PL1.Indice = Index
-		
-		'Lotação
-		PL1.Tipo = TIPO_LIVRE
-		PL1.Titulo = "Lotação"
-		PL1.Campo1 = "lotCodLotacao"
-		PL1.Campo2 = "lotDenominacao"
-		PL1.Sql = "LOTACAO WHERE lotCodEmpresa='" & Replace(CR77Lib.P_EmpLotac, "'", "''") & "' AND lotHabilitado=0"
-		PL1.SqlOrdCod = "ORDER BY lotCodLotacao ASC"
-		PL1.SqlOrdAlfa = "ORDER BY lotDenominacao ASC"
-		PL1.Ativa()
-		
+		sAtivaListaLotacao(PL1, Index)
 	End Sub
 	
 	Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
