@@ -85,12 +85,14 @@ Module I_Main
         ' '' Verificar Licença
         ' ''
         If Not CR77Lib.CR_f77VerificaLicenca(0, 0) Then
+            CR77Lib.CR_s77FechaCustomizacoes()
             Exit Sub
         End If
         ''
         '' BootUpdate
         ''
         If Not CR77Lib.CR_f77BootUp() Then
+            CR77Lib.CR_s77FechaCustomizacoes()
             Exit Sub
         End If
 

@@ -4,13 +4,14 @@ Imports Indic
 Public Class InicioTests
 
     <Fact>
-    Public Sub Main_ComLoginCerto_ChegaAoBloqueioDaLicenca()
+    Public Sub Main_ComLoginCerto_ChegaAoBloqueioDaLicenca_ELiberaAEstacao()
         Sessao.Prepara()
         Sessao.RespondeLogin("ADMIN", "admin")
         I_Main.Main()
         Assert.Equal("ADMIN", CR77LibLogin.HSIS.UsrNome)
         Assert.Contains(Sessao.Mensagens, Function(m) m.StartsWith(CR77Lib.oErr.CR_TextoMsg(310)))
         Assert.Null(CR77LibView.FMDI)
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SIS_CTRL_ACESSO WHERE NroEstacao = " & CR77LibLogin.HSIS.NroEstacao)))
     End Sub
 
     <Fact>
