@@ -283,6 +283,9 @@ Namespace Global.CR77Lib
                 Try
                     If String.Equals(p.MainWindowTitle, Titulo, StringComparison.OrdinalIgnoreCase) Then Return True
                     If String.Equals(p.ProcessName, sPrograma, StringComparison.OrdinalIgnoreCase) Then Return True
+                    ' Under Mono a program runs as a mono process; its program file is in its command line.
+                    Dim sCmd As String = "/proc/" & p.Id & "/cmdline"
+                    If IO.File.Exists(sCmd) AndAlso Array.Exists(IO.File.ReadAllText(sCmd).Split(ChrW(0)), Function(a) String.Equals(IO.Path.GetFileNameWithoutExtension(a), sPrograma, StringComparison.OrdinalIgnoreCase)) Then Return True
                 Catch
                 End Try
             Next
