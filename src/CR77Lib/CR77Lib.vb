@@ -130,7 +130,7 @@ Namespace Global.CR77Lib
         End Sub
 
         Private Sub sTeclaAjuda(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-            If e.KeyCode = System.Windows.Forms.Keys.F1 Then CR_s77ObtemAjuda(VisualBasic6_Support.App6.HelpFile)
+            If e.KeyCode = System.Windows.Forms.Keys.F1 Then e.Handled = True : CR_s77ObtemAjuda(VisualBasic6_Support.App6.HelpFile)
         End Sub
 
         ''' <summary>The help file's path under the root directory.</summary>
