@@ -61,9 +61,9 @@ Module I_IND
         Dim iLoop As Short
         Dim pExistePrivilegioN1 As Short, pExistePrivilegioN2 As Short
 
-        ' Any failing statement is skipped and the function carries on. It returns False only when
-        ' the security search reports 2.
-        On Error Resume Next
+        ' A failing statement ends the check with False. It also returns False when the security
+        ' search reports 2.
+        On Error GoTo TrataErro
 
         I_fVerificaAcesso = True
 
@@ -323,6 +323,10 @@ Module I_IND
 Retorno:
         oSeg = Nothing
         VBLibrary.VB6ArrayMethods.Erase6(P_Rec)
+        Exit Function
+TrataErro:
+        I_fVerificaAcesso = False
+        Resume Retorno
     End Function
 
     '''''---------------------------------------------------------------------------
