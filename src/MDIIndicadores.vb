@@ -323,7 +323,7 @@ ErrorMDI:
         Dim sTempoAtual As Short
         ' Idle seconds are the tick count now minus the tick of the last input, rounded to whole
         ' seconds. For example, 5,000,000 − 4,100,000 ms gives 900 s.
-        sTempoAtual = FormatNumber((GetTickCount() - lpdw.dwTime) / 1000, 0) ' Segundos
+        sTempoAtual = Math.Min(CDbl(FormatNumber((GetTickCount() - lpdw.dwTime) / 1000, 0)), Short.MaxValue) ' Segundos
 
         If Not I_ModBloqInatRestAcesso Then
             ' Saves the idle time at the moment of locking, for the deferral test below.
@@ -337,6 +337,8 @@ ErrorMDI:
                             Exit Sub
                         End If
                         oAudit.CR_Registra("Módulo bloqueado por limite do tempo de inatividade")
+                    Else
+                        Exit Sub
                     End If
                 Else
                     oAudit.CR_Registra("Módulo bloqueado por entrada em horário restrito")

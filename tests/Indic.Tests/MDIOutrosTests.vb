@@ -82,13 +82,19 @@ Public Class MDIOutrosTests
     End Sub
 
     <Fact>
-    Public Sub Timer_NaoBloqueiaAntesDoLimite_BloqueiaEmHorarioRestritoAteUmLogin()
+    Public Sub Timer_NaoBloqueiaAntesDoLimiteNemForaDoHorario_BloqueiaEmHorarioRestritoAteUmLogin()
         Sessao.Conecta()
         Sessao.Executa("DELETE FROM SIS_USUARIO WHERE usuCodUsuario = 'BETO'")
         Sessao.Executa("DELETE FROM SIS_RESTRICAO_HORARIO WHERE rhoCodUsuario = 'BETO'")
         Sessao.Executa("INSERT INTO SIS_USUARIO VALUES ('BETO', '" & Sessao.Senha("beto") & "', 1)")
         Sessao.Executa("INSERT INTO SIS_USUARIO_EMPRESA VALUES ('BETO', '001', 0) ON DUPLICATE KEY UPDATE uemTipoRestricao = 0")
         Dim mdi = Sessao.AbreMDI("beto", "beto")
+        mdi.Timer1.Tick()
+        Assert.Equal("ATIVO", mdi.stBar.Panels(3).Text)
+        ' Outside restricted hours and with no inactivity limit it does not lock either.
+        CR77Lib.I_RestricaoHorario = 1
+        CR77Lib.I_TempoMaxInatividade = 0
+        RespondeDialogos(Nothing, Nothing)
         mdi.Timer1.Tick()
         Assert.Equal("ATIVO", mdi.stBar.Panels(3).Text)
         Sessao.Executa("INSERT INTO SIS_RESTRICAO_HORARIO VALUES ('BETO', " & Weekday(Now) & ", '00:00', '23:59')")
