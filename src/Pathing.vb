@@ -27,7 +27,7 @@ Module Pathing
         ' reference.
         Dim size As Integer = sb.Capacity
 
-        If originalPath(1) = ":"c Then
+        If originalPath.Length >= 2 AndAlso originalPath(1) = ":"c Then
             Dim driveLetter As Char = originalPath.Chars(0)
             If (driveLetter >= "a"c AndAlso driveLetter <= "z"c) OrElse (driveLetter >= "A"c AndAlso driveLetter <= "Z"c) Then
 
@@ -38,7 +38,7 @@ Module Pathing
                     Dim di As New DirectoryInfo(originalPath)
                     ' Strip the drive root so only the relative part is kept: "Z:\CR80_AMB\ARCHY"
                     ' has root "Z:\" (3 characters), leaving "CR80_AMB\ARCHY".
-                    Dim dirName As String = Path.GetFullPath(originalPath).Substring(Path.GetPathRoot(originalPath).Length)
+                    Dim dirName As String = Path.GetFullPath(originalPath).Substring(Path.GetPathRoot(Path.GetFullPath(originalPath)).Length)
                     Return Path.Combine(sb.ToString().Trim(), dirName)
                 End If
             End If
