@@ -66,6 +66,10 @@ Partial Friend Class f76DepRelPerfilEstatistico
 		End While
 
 L0: 
+		On Error Resume Next
+		If Not rs Is Nothing Then
+			If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+		End If
 		Exit Sub
 L1: 
 		' The routine tag passed here is what identifies this loader in the error report, so
