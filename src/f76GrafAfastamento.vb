@@ -347,10 +347,9 @@ Err_Rtn:
       GoTo Error_Ret
     End If
     Dim qtdReg As Long = CLng(dset.Fields("Total").Value)
-    Dim qtdCmp As Short = CShort((vld_pd_fin - vld_pd_ini) + 1)
     ' Progress percent per step. Example: 10 rows, 2 types and 3 competências give 100 / (10*2*3 +
     ' 3) ≈ 1.59.
-    Qb1 = 100 / ((qtdReg * CShort(iTpAfast * qtdCmp)) + qtdCmp)
+    Qb1 = 100 / ((qtdReg * CShort(iTpAfast * cntCom)) + cntCom)
     SQls = "SELECT * "
     SQls = SQls & sql
     ' Each order ends with hafCodPessoa, so a person's rows come together. The first-row check on
@@ -381,6 +380,7 @@ Err_Rtn:
         SQls = SQls & " ORDER BY mteNroFilial, CodArea, hafCodPessoa, hafDataInicioAfast ASC"
       End If
     End If
+    dset.Close()
     dset = CR77LibLogin.HSIS.BDConexao.Execute(SQls, , 0)
     Dim oQbrArea As o76GrafAfastamento
     oQbrArea = oGrfAf
@@ -494,7 +494,7 @@ Err_Rtn:
       Else
         ' Later rows of the same person skip the seeding. Progress still moves by the steps the
         ' seeding would have taken.
-        iProcessado = iProcessado + CShort(iTpAfast * qtdCmp)
+        iProcessado = iProcessado + CShort(iTpAfast * cntCom)
         iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Afastamentos...: " & iTpAfast & "/" & iTpAfast & " - Competência: " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 1/2", iProcessado * Qb1)
         VBLibrary.VB6Methods.DoEvents6()
       End If
@@ -624,6 +624,8 @@ Proximo_cmp:
     End If
 ' This is reached on success, on an empty result and after an error.
 Error_Ret:
+    If Not dset Is Nothing AndAlso dset.State = ADODB.ObjectStateEnum.adStateOpen Then dset.Close()
+    dset = Nothing
     CR77Lib.oProgresso.CR_Termina()
     CR77Lib.oAudit.CR_Registra("Gráficos Afastamentos")
     Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
@@ -682,8 +684,8 @@ Trata_Erro:
         PL1.Campo2 = "eslLotacaoDenominacao"
 
         PL1.Sql = "ESTRUTURA_LOTACAO"
-        PL1.SqlOrdCod = "eslLotacaoNroSeql ASC"
-        PL1.SqlOrdAlfa = "eslLotacaoDenominacao ASC"
+        PL1.SqlOrdCod = "ORDER BY eslLotacaoNroSeql ASC"
+        PL1.SqlOrdAlfa = "ORDER BY eslLotacaoDenominacao ASC"
     End Select
     PL1.Ativa()
   End Sub
