@@ -481,6 +481,7 @@ Grava_Acumulador:
 							.Salva(1, False)
 						End With
 					End If
+					dsetvr.Close()
 					
 Prox_Trab1: 
 					lAcumProg = lAcumProg + 1
@@ -939,8 +940,8 @@ Retorna_Sub:
 				PL1.Campo1 = "eslLotacaoNroSeql"
 				PL1.Campo2 = "eslLotacaoDenominacao"
 				PL1.Sql = "ESTRUTURA_LOTACAO"
-				PL1.SqlOrdCod = "eslLotacaoNroSeql ASC"
-				PL1.SqlOrdAlfa = "eslLotacaoDenominacao ASC"
+				PL1.SqlOrdCod = "ORDER BY eslLotacaoNroSeql ASC"
+				PL1.SqlOrdAlfa = "ORDER BY eslLotacaoDenominacao ASC"
 		End Select
 		PL1.Ativa()
 		
