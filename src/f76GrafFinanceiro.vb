@@ -190,11 +190,8 @@ Friend Class f76GrafFinanceiro
         vtValores.Add(lDataFin)
         vtValores.Add(CDate(Me.txeDataInicial.FormattedText))
         vtValores.Add(CDate(Me.txeDataFinal.FormattedText))
-        ' With every listed type checked no payroll-type filter is added, as in f77GrafAbsenteismo.
-        If vtTpFol.Count < Me.lstTpFol.ListCount Then
-            sSql = sSql & " AND fihTipoFolhaSecund IN (" & Mid(sInTpFol, 3) & ")"
-            vtValores.AddRange(vtTpFol)
-        End If
+        sSql = sSql & " AND fihTipoFolhaSecund IN (" & Mid(sInTpFol, 3) & ")"
+        vtValores.AddRange(vtTpFol)
 
         '----------------------------
         ' Verifica opções de geração dos gráficos

@@ -127,14 +127,9 @@ Friend Class f77GrafAbsenteismo
         End If
 
         '----------------------------------------------------------------------------
-        If nCont = Me.lstTpFol.ListCount Then
-            ' selecionou todos os tipos de folha
-            bTipoPrec = False
-        Else
-            ' When every listed type is checked, no payroll-type filter is added at all. Records
-            ' of types not shown in the list are then included too.
-            bTipoPrec = True
-        End If
+        ' The payroll-type filter is always added, also when every listed type is checked, as a
+        ' global user's list holds only the types of the user's profile.
+        bTipoPrec = True
 
         '-----------------------------------------
         ' Foi definido a rotina 24 para as denominações do grupo, subgrupo e metas
@@ -392,6 +387,7 @@ Friend Class f77GrafAbsenteismo
             End If
         End If
         '
+        If Not dsethd Is Nothing AndAlso dsethd.State = ADODB.ObjectStateEnum.adStateOpen Then dsethd.Close()
         dsethd = CR77LibLogin.HSIS.BDConexao.Execute(sSelect, , 0)
 
         ' The previous-key variables are primed from the first record, so that record does not
@@ -675,6 +671,8 @@ Retorno28:
 ' always ended and the pointer reset.
 L2:
         Call CR77Lib.oProgresso.CR_Termina()
+        If Not dsetdt Is Nothing AndAlso dsetdt.State = ADODB.ObjectStateEnum.adStateOpen Then dsetdt.Close()
+        If Not dsethd Is Nothing AndAlso dsethd.State = ADODB.ObjectStateEnum.adStateOpen Then dsethd.Close()
 
         Me.MousePointer = 0
         Exit Sub
@@ -699,6 +697,7 @@ Label_ProcessaRegFichaFin:
 
         sSelect = sSelect & " AND finCodigoRubrica = grrCodigoRubrica"
         sSelect = sSelect & " AND grrCodEmpresa = gsgCodEmpresa"
+        sSelect = sSelect & " AND grrCodEmpresa = ?"
         sSelect = sSelect & " AND grrCodGrupo = gsgCodGrupo"
         sSelect = sSelect & " AND grrCodSubGrupo = gsgCodSubGrupo"
 
@@ -710,7 +709,8 @@ Label_ProcessaRegFichaFin:
         ' solicita classificacao pelo codigo do subgrupo para ficar mais facil
         ' montar o vetor de quebra
         sSelect = sSelect & " ORDER BY grrCodSubGrupo, grrCodigoRubrica"
-        dsetdt = CR77LibLogin.HSIS.BDConexao.Execute(sSelect, , 0)
+        If Not dsetdt Is Nothing AndAlso dsetdt.State = ADODB.ObjectStateEnum.adStateOpen Then dsetdt.Close()
+        dsetdt = CR77Lib.fConsulta(sSelect, CR77Lib.P_EmpRubrica)
 
         ' monta vetor de quebra
         vtQbr(1).SbGrp = vrCodSubgrupo1
@@ -954,8 +954,8 @@ Label_RetornaDesvio:
                 Me.PL1.Campo1 = "eslLotacaoNroSeql"
                 Me.PL1.Campo2 = "eslLotacaoDenominacao"
                 Me.PL1.Sql = "ESTRUTURA_LOTACAO"
-                Me.PL1.SqlOrdCod = "eslLotacaoNroSeql ASC"
-                Me.PL1.SqlOrdAlfa = "eslLotacaoDenominacao ASC"
+                Me.PL1.SqlOrdCod = "ORDER BY eslLotacaoNroSeql ASC"
+                Me.PL1.SqlOrdAlfa = "ORDER BY eslLotacaoDenominacao ASC"
 
             Case 4
                 Me.PL1.Tipo = CRPLst80.crEnumTipoPickList.PLSimples

@@ -31,6 +31,9 @@ Public Class AbsenteismoTests
         Sessao.Executa("INSERT INTO GRUPO VALUES ('001', 10, 'Absenteísmo')")
         Sessao.Executa("INSERT INTO GRUPAMENTO VALUES ('001', 10, 1, 'R', 'Faltas'), ('001', 10, 2, 'V', 'Horas Planejadas'), ('001', 10, 3, 'R', 'Extras')")
         Sessao.Executa("INSERT INTO GRUPAMENTO_RUBRICA VALUES ('001', 10, 1, 'F01', 8, 1), ('001', 10, 1, 'F02', 1, 2), ('001', 10, 2, 'H01', 1, 1), ('001', 10, 3, 'X01', 1, 1)")
+        ' Another company's subgroup with the same codes, not to be counted.
+        Sessao.Executa("INSERT INTO GRUPAMENTO VALUES ('002', 10, 1, 'R', 'Faltas')")
+        Sessao.Executa("INSERT INTO GRUPAMENTO_RUBRICA VALUES ('002', 10, 1, 'F01', 8, 1)")
         Sessao.Executa("INSERT INTO PARAMETRO_GEF VALUES (1, '001', 0, 59, '3,5')")
         ' person, month, payroll type, branch
         For Each c In {"1,1,1203,1", "1,2,1203,1", "2,1,1203,1", "2,2,1203,1", "3,1,1203,2", "3,2,1203,2", "1,1,1301,1"}
@@ -96,7 +99,7 @@ Public Class AbsenteismoTests
     End Sub
 
     <Fact>
-    Public Sub Carga_UsuarioGlobalVeSoOsTiposDoPerfil_GrupoPadraoDasOpcoes()
+    Public Sub Carga_UsuarioGlobalVeEImprimeSoOsTiposDoPerfil_GrupoPadraoDasOpcoes()
         Sessao.Conecta()
         Sessao.Executa("DELETE FROM SIS_USUARIO WHERE usuCodUsuario = 'BETO'")
         Sessao.Executa("INSERT INTO SIS_USUARIO VALUES ('BETO', '" & Sessao.Senha("beto") & "', 1)")
@@ -110,6 +113,19 @@ Public Class AbsenteismoTests
             Assert.Equal("13.01 - Férias", tela.lstTpFol.List(0))
             Assert.Equal("Absenteísmo", tela.txDenomGrupo.Text)
             Assert.True(tela.cmdPLst(6).Enabled And tela.cmdPLst(7).Enabled)
+            ' Every listed type checked still leaves out the types outside the profile.
+            Environment.SetEnvironmentVariable("INDIC_RELATORIO_SAIDA", saida)
+            tela.lstTpFol.Selected(0) = True
+            Escolhe(tela, 6, "1")
+            Escolhe(tela, 7, "2")
+            tela.txeDataInicial.Text = "01/01/2024"
+            tela.txeDataFinal.Text = "29/02/2024"
+            tela.CRTBAR1.Clica("IMPRIME")
+            Dim rs = CR77LibLogin.HSIS.BDConexao.Execute("SELECT CodPessoa, Competencia, ValorFinanc FROM GRAF_FINANCEIRO WHERE NroEstacao = " &
+                CR77LibLogin.HSIS.NroEstacao & " AND CodRelatorio = 'GRFABS' AND CodPessoa <> 0")
+            Assert.Equal("1;202401;80,00", rs.Fields(0).Value & ";" & rs.Fields(1).Value & ";" & rs.Fields(2).Value)
+            rs.MoveNext()
+            Assert.True(rs.EOF)
         Finally
             Sessao.Executa("DELETE FROM SIS_OPCAO_MODULO WHERE opmNroModulo = 22 AND opmGrupo IN (4, 6)")
         End Try
