@@ -793,8 +793,8 @@ ErrorHandler:
                 PL1.Campo1 = "eslLotacaoNroSeql"
                 PL1.Campo2 = "eslLotacaoDenominacao"
                 PL1.Sql = "ESTRUTURA_LOTACAO"
-                PL1.SqlOrdCod = "eslLotacaoNroSeql ASC"
-                PL1.SqlOrdAlfa = "eslLotacaoDenominacao ASC"
+                PL1.SqlOrdCod = "ORDER BY eslLotacaoNroSeql ASC"
+                PL1.SqlOrdAlfa = "ORDER BY eslLotacaoDenominacao ASC"
         End Select
         PL1.Ativa()
     End Sub
