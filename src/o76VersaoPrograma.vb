@@ -123,6 +123,9 @@ Class o76VersaoPrograma
             Exit Sub
         End If
 
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
         mvarDset = New ADODB.Recordset
 
@@ -130,7 +133,7 @@ Class o76VersaoPrograma
         ' example O'X becomes O''X.
         sSQL = "SELECT * FROM SIS_VERSAO_PROGRAMA"
         '+++ VERIFICA OS PARÂMETROS DO FILTRO +++
-        sSQL = sSQL & " WHERE vpgNomePrograma ='" & Replace(mvpgNomePrograma, "'", "''") & "'"
+        sSQL = sSQL & " WHERE vpgNomePrograma ='" & Replace(Left(mvpgNomePrograma, 8), "'", "''") & "'"
 
         ' An empty result leaves the properties as they were and sets Retorno to 1.
         mvarDset = mvarCn.Execute(sSQL, , 0)
@@ -138,10 +141,12 @@ Class o76VersaoPrograma
         'SE O ARQUIVO ESTA VAZIO SAI COM RETORNO 1
         If mvarDset.EOF Then
             mvarRetorno = 1
+            mvarDset.Close()
             Exit Sub
         End If
 
         sMoveDados()
+        mvarDset.Close()
         Exit Sub
 
 Err_Trata:
