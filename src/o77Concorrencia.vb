@@ -35,6 +35,8 @@ Class o77Concorrencia
 
     Private Sub sAbreConexao()
         If oCon Is Nothing Then oCon = New ADODB.ConnectionClass
+        ' A helper that failed left its connection open.
+        If oCon.State = ADODB.ObjectStateEnum.adStateOpen Then oCon.Close()
         With oCon
             ' A CommandTimeout of 0 makes ADO wait for commands without limit.
             .CommandTimeout = 0
@@ -276,25 +278,28 @@ Class o77Concorrencia
 
         sSql = "SELECT * FROM SIS_CTRL_ACESSO"
         sAbreConexao()
-        sSql = sSql & " ORDER BY NroEstacao ASC"
-        oRs = oCon.Execute(sSql, , 0)
+        Try
+            sSql = sSql & " ORDER BY NroEstacao ASC"
+            oRs = oCon.Execute(sSql, , 0)
 
-        Do While Not oRs.EOF
-            iNroEstacao = oRs.Fields("NroEstacao").Value
-            sTimeStamp = oRs.Fields("Controle").Value
+            Do While Not oRs.EOF
+                iNroEstacao = oRs.Fields("NroEstacao").Value
+                sTimeStamp = oRs.Fields("Controle").Value
 
-            If fDelta(sTimeStamp) > 2100 Then
-                oCon.Execute("UPDATE SIS_CTRL_ACESSO SET StatusConexao=1 WHERE NroEstacao=" & iNroEstacao)
-            End If
-            oRs.MoveNext()
+                If fDelta(sTimeStamp) > 2100 Then
+                    oCon.Execute("UPDATE SIS_CTRL_ACESSO SET StatusConexao=1 WHERE NroEstacao=" & iNroEstacao)
+                End If
+                oRs.MoveNext()
 
-            ' Lets the form process its messages during the scan.
-            VBLibrary.VB6Methods.DoEvents6()
-        Loop
+                ' Lets the form process its messages during the scan.
+                VBLibrary.VB6Methods.DoEvents6()
+            Loop
 
-        oCon.Execute("DELETE FROM SIS_CTRL_ACESSO WHERE StatusConexao=1")
-        oRs = Nothing
-        sFechaConexao()
+            oCon.Execute("DELETE FROM SIS_CTRL_ACESSO WHERE StatusConexao=1")
+            oRs = Nothing
+        Finally
+            sFechaConexao()
+        End Try
 
     End Sub
 
