@@ -589,6 +589,7 @@ Trata_Erro:
 
         Dim pvarSql As String
         Dim pvarWhere As String
+        Dim pvarOutras As String
         pvarSql = ""
         pvarWhere = ""
 
@@ -613,6 +614,12 @@ Trata_Erro:
         pvarWhere = pvarWhere & " AND pcaDtRegistro < " & CR_FormatData(mpcaDtRegistro, mvarTipoBanco)
         pvarWhere = pvarWhere & " AND (pcaManterNoCadastro=0"
         pvarWhere = pvarWhere & " OR pcaManterNoCadastro IS NULL))"
+
+        '  Pessoas com outras matrículas externas mantêm seus dados de pessoa
+
+        pvarOutras = " (SELECT mteCodPessoa FROM MATRICULA_EXTERNA"
+        pvarOutras = pvarOutras & " WHERE mteCodEmpresa<>?"
+        pvarOutras = pvarOutras & " OR mteCandidato<>1 OR mteCandidato IS NULL)"
 
         '  Remove formação escolar
 
@@ -683,19 +690,19 @@ Trata_Erro:
 
         pvarSql = "DELETE FROM PESSOA_FISICA"
         pvarSql = pvarSql & " WHERE pfiCodPessoa IN"
-        Call mvarCn.Execute(pvarSql & pvarWhere)
+        Call CR77Lib.fConsultaEm(mvarCn, pvarSql & pvarWhere & " AND pfiCodPessoa NOT IN" & pvarOutras, pEmp)
 
         '  Remove pessoa pess
 
         pvarSql = "DELETE FROM PESSOA_PESS"
         pvarSql = pvarSql & " WHERE pesCodPessoa IN"
-        Call mvarCn.Execute(pvarSql & pvarWhere)
+        Call CR77Lib.fConsultaEm(mvarCn, pvarSql & pvarWhere & " AND pesCodPessoa NOT IN" & pvarOutras, pEmp)
 
         '  Remove pessoa jurídica
 
         pvarSql = "DELETE FROM PESSOA_JURIDICA"
         pvarSql = pvarSql & " WHERE pjuCodPessoa IN"
-        Call mvarCn.Execute(pvarSql & pvarWhere)
+        Call CR77Lib.fConsultaEm(mvarCn, pvarSql & pvarWhere & " AND pjuCodPessoa NOT IN" & pvarOutras, pEmp)
 
         '  Remove pessoa foto
 
