@@ -115,11 +115,11 @@ Err_Rtn:
     Dim x As Short
     Dim sql As String = ""
     Dim SQls As String = ""
-    Dim Qb1 As Object = Nothing
-    Dim Qb2 As Object = Nothing
-    Dim Qb3 As Object = Nothing
-    Dim Qb4 As Object = Nothing
-    Dim Qb5 As Object = Nothing
+    Dim pctPasso As Object = Nothing
+    Dim dtInicCmp As Object = Nothing
+    Dim dtInicAfast As Object = Nothing
+    Dim dtFimCmp As Object = Nothing
+    Dim dtFimAfast As Object = Nothing
     Dim iRet As Short
     On Error GoTo Trata_Erro
     DescrTpPes = ""
@@ -349,7 +349,7 @@ Err_Rtn:
     Dim qtdReg As Long = CLng(dset.Fields("Total").Value)
     ' Progress percent per step. Example: 10 rows, 2 types and 3 competências give 100 / (10*2*3 +
     ' 3) ≈ 1.59.
-    Qb1 = 100 / ((qtdReg * CShort(iTpAfast * cntCom)) + cntCom)
+    pctPasso = 100 / ((qtdReg * CShort(iTpAfast * cntCom)) + cntCom)
     SQls = "SELECT * "
     SQls = SQls & sql
     ' Each order ends with hafCodPessoa, so a person's rows come together. The first-row check on
@@ -481,7 +481,7 @@ Err_Rtn:
               aa = aa + 1
               mm = 1
             End If
-            iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Afastamentos...: " & itm & "/" & iTpAfast & " - Competência: " & Strings.Left(cmpInic, 4) & "/" & Strings.Right(cmpInic, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 1/2", iProcessado * Qb1)
+            iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Afastamentos...: " & itm & "/" & iTpAfast & " - Competência: " & Strings.Left(cmpInic, 4) & "/" & Strings.Right(cmpInic, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 1/2", iProcessado * pctPasso)
             VBLibrary.VB6Methods.DoEvents6()
             ' The next month is tested before moving on, so vld_pd_fin itself is saved and the
             ' loop stops after it.
@@ -495,7 +495,7 @@ Err_Rtn:
         ' Later rows of the same person skip the seeding. Progress still moves by the steps the
         ' seeding would have taken.
         iProcessado = iProcessado + CShort(iTpAfast * cntCom)
-        iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Afastamentos...: " & iTpAfast & "/" & iTpAfast & " - Competência: " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 1/2", iProcessado * Qb1)
+        iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Afastamentos...: " & iTpAfast & "/" & iTpAfast & " - Competência: " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 1/2", iProcessado * pctPasso)
         VBLibrary.VB6Methods.DoEvents6()
       End If
 
@@ -505,35 +505,35 @@ Err_Rtn:
       Do
         aa = CShort(Val(Strings.Left(cmpInicAux, 4)))
         mm = CShort(Val(Strings.Right(cmpInicAux, 2)))
-        ' Qb2 is the first day and Qb4 the last day of the competência month.
-        Qb2 = VBLibrary.VB6Methods.Format6("01/" & VBLibrary.VB6Methods.Format6(mm, "0#", 0, 0) & "/" & aa, "dd/mm/yyyy", 0, 0)
+        ' The first and the last day of the competência month.
+        dtInicCmp = VBLibrary.VB6Methods.Format6("01/" & VBLibrary.VB6Methods.Format6(mm, "0#", 0, 0) & "/" & aa, "dd/mm/yyyy", 0, 0)
         Dim quantDias As Short = CR77Lib.oLib.CR_fUltimoDiaMes(mm, aa)
-        Qb4 = VBLibrary.VB6Methods.Format6(quantDias & "/" & VBLibrary.VB6Methods.Format6(mm, "0#", 0, 0) & "/" & aa, "dd/mm/yyyy", 0, 0)
+        dtFimCmp = VBLibrary.VB6Methods.Format6(quantDias & "/" & VBLibrary.VB6Methods.Format6(mm, "0#", 0, 0) & "/" & aa, "dd/mm/yyyy", 0, 0)
         ' Dates are compared as yyyy/mm/dd text, whose string order matches date order. The leave
         ' must start by month end and must not have returned before month start.
-        If VBLibrary.VB6Methods.Format6(Qb4, "yyyy/mm/dd", 0, 0) >= VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) Then
-          If IsDBNull(dset.Fields("hafDataRetorno").Value) OrElse VBLibrary.VB6Methods.Format6(Qb2, "yyyy/mm/dd", 0, 0) <= VBLibrary.VB6Methods.Format6(dset.Fields("hafDataRetorno").Value, "yyyy/mm/dd", 0, 0) Then
+        If VBLibrary.VB6Methods.Format6(dtFimCmp, "yyyy/mm/dd", 0, 0) >= VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) Then
+          If IsDBNull(dset.Fields("hafDataRetorno").Value) OrElse VBLibrary.VB6Methods.Format6(dtInicCmp, "yyyy/mm/dd", 0, 0) <= VBLibrary.VB6Methods.Format6(dset.Fields("hafDataRetorno").Value, "yyyy/mm/dd", 0, 0) Then
             'validar período de abrangência
-            If VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) >= VBLibrary.VB6Methods.Format6(Qb2, "yyyy/mm/dd", 0, 0) And VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) <= VBLibrary.VB6Methods.Format6(Qb4, "yyyy/mm/dd", 0, 0) Then 'Data de Início do Afastamento maior ou igual data de inicio e menor ou igual data de fim
-              ' Qb3 is the later of the leave start and month start; Qb5 is the earlier of the
-              ' return and month end. A leave with no return runs to month end.
-              Qb3 = dset.Fields("hafDataInicioAfast").Value
-            ElseIf VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) < VBLibrary.VB6Methods.Format6(Qb2, "yyyy/mm/dd", 0, 0) Then
-              Qb3 = Qb2
+            If VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) >= VBLibrary.VB6Methods.Format6(dtInicCmp, "yyyy/mm/dd", 0, 0) And VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) <= VBLibrary.VB6Methods.Format6(dtFimCmp, "yyyy/mm/dd", 0, 0) Then 'Data de Início do Afastamento maior ou igual data de inicio e menor ou igual data de fim
+              ' The leave's days in the month run from the later of its start and the month start to
+              ' the earlier of its return and the month end. A leave with no return runs to month end.
+              dtInicAfast = dset.Fields("hafDataInicioAfast").Value
+            ElseIf VBLibrary.VB6Methods.Format6(dset.Fields("hafDataInicioAfast").Value, "yyyy/mm/dd", 0, 0) < VBLibrary.VB6Methods.Format6(dtInicCmp, "yyyy/mm/dd", 0, 0) Then
+              dtInicAfast = dtInicCmp
             Else
               GoTo Proximo_cmp 'Data de Início do Afastamento é maior que a data de final da competência
             End If
             If IsDBNull(dset.Fields("hafDataRetorno").Value) Then
-              Qb5 = Qb4
-            ElseIf VBLibrary.VB6Methods.Format6(dset.Fields("hafDataRetorno").Value, "yyyy/mm/dd", 0, 0) > VBLibrary.VB6Methods.Format6(Qb4, "yyyy/mm/dd", 0, 0) Then
-              Qb5 = Qb4
+              dtFimAfast = dtFimCmp
+            ElseIf VBLibrary.VB6Methods.Format6(dset.Fields("hafDataRetorno").Value, "yyyy/mm/dd", 0, 0) > VBLibrary.VB6Methods.Format6(dtFimCmp, "yyyy/mm/dd", 0, 0) Then
+              dtFimAfast = dtFimCmp
             Else
-              Qb5 = dset.Fields("hafDataRetorno").Value
+              dtFimAfast = dset.Fields("hafDataRetorno").Value
             End If
 
             ' The count is inclusive, so both ends count. Example: a leave starting on day 20 of a
             ' 30-day month with no return gives 30 - 20 + 1 = 11 days.
-            Dim quantDiasAfast As Integer = CInt(VBLibrary.VB6VariantMethods.DateDiff6("d", Qb3, Qb5, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1)
+            Dim quantDiasAfast As Integer = CInt(VBLibrary.VB6VariantMethods.DateDiff6("d", dtInicAfast, dtFimAfast, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1)
             oGrfAf.Competencia = cmpInicAux
             oGrfAf.TipoAfastamento = CStr(dset.Fields("hafTipoAfastamento").Value)
             oGrfAf.DenominacaoAfastamento = CStr(dset.Fields("tafDenominacao").Value)
@@ -570,7 +570,7 @@ Proximo_cmp:
           aa = aa + 1
           mm = 1
         End If
-        iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Competência: " & Strings.Left(cmpInicAux, 4) & "/" & Strings.Right(cmpInicAux, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 2/2", iProcessado * Qb1)
+        iRet = CR77LibView.CR_fSetProgresso("Gráficos Afastamentos...", 1, "Processando Competência: " & Strings.Left(cmpInicAux, 4) & "/" & Strings.Right(cmpInicAux, 2) & " de " & Strings.Left(vld_pd_fin, 4) & "/" & Strings.Right(vld_pd_fin, 2), "Processo: " & intCount1 & "/" & qtdReg & " - Fase 2/2", iProcessado * pctPasso)
         VBLibrary.VB6Methods.DoEvents6()
         ' Same end test as in the first phase: the final competência is processed, then the loop
         ' exits.
