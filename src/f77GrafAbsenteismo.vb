@@ -92,8 +92,6 @@ Friend Class f77GrafAbsenteismo
         Dim iCtd As Integer
         Dim nCont As Short
 
-        Dim bTipoPrec As Boolean
-
         Dim I_Index As Short
         Dim aux_str As String
 
@@ -125,11 +123,6 @@ Friend Class f77GrafAbsenteismo
             CR77Lib.oErr.CR_Msg(267, 16, "Crítica")
             Exit Sub
         End If
-
-        '----------------------------------------------------------------------------
-        ' The payroll-type filter is always added, also when every listed type is checked, as a
-        ' global user's list holds only the types of the user's profile.
-        bTipoPrec = True
 
         '-----------------------------------------
         ' Foi definido a rotina 24 para as denominações do grupo, subgrupo e metas
@@ -279,18 +272,17 @@ Friend Class f77GrafAbsenteismo
         sWhere = sWhere & " AND fihDtFimVigencia <= " & CR77Lib.oLib.CR_FormatData(Me.txeDataFinal.FormattedText, CR77LibLogin.HSIS.BDClasse)
         '
         ' verifica se seleciona tipo de folha
-        If bTipoPrec Then
-            ' The OR chain is wrapped in parentheses so that it combines as one condition with the
-            ' ANDs before it.
-            For I_Index = 1 To nCont
-                If I_Index = 1 Then
-                    sWhere = sWhere & " AND (fihTipoFolhaSecund = '" & vtTpFol(I_Index) & "'"
-                Else
-                    sWhere = sWhere & " OR fihTipoFolhaSecund = '" & vtTpFol(I_Index) & "'"
-                End If
-            Next
-            sWhere = sWhere & ")"
-        End If
+        ' The payroll-type filter is always added, also when every listed type is checked, as a
+        ' global user's list holds only the types of the user's profile. The OR chain is wrapped
+        ' in parentheses so that it combines as one condition with the ANDs before it.
+        For I_Index = 1 To nCont
+            If I_Index = 1 Then
+                sWhere = sWhere & " AND (fihTipoFolhaSecund = '" & vtTpFol(I_Index) & "'"
+            Else
+                sWhere = sWhere & " OR fihTipoFolhaSecund = '" & vtTpFol(I_Index) & "'"
+            End If
+        Next
+        sWhere = sWhere & ")"
 
         '----------------------------
         ' Verifica opções de geração dos gráficos
