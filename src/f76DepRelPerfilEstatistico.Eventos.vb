@@ -642,9 +642,9 @@ LbErro:
 
 	End Sub
 	Private Sub txtidade_KeyPress(ByRef Index As Short, ByRef KeyAscii As Short)
-		' Only digits and Backspace pass through unchanged.
+		' Only digits and Backspace pass; any other key is cancelled.
 		If KeyAscii <> System.Windows.Forms.Keys.Back AndAlso (KeyAscii < Asc("0") Or KeyAscii > Asc("9")) Then
-			KeyAscii = 2
+			KeyAscii = 0
 		End If
 	End Sub
 

@@ -586,9 +586,9 @@ Erro_Carrega:
     End Sub
 
     Private Sub txtidade_KeyPress(ByRef Index As Short, ByRef KeyAscii As Short)
-        ' Only backspace (8) and the digits 48–57 pass unchanged.
+        ' Only backspace (8) and the digits 48–57 pass; any other key is cancelled.
         If KeyAscii <> 8 And (KeyAscii < 48 Or KeyAscii > 57) Then
-            KeyAscii = 2
+            KeyAscii = 0
         End If
     End Sub
 
@@ -606,7 +606,7 @@ Erro_Carrega:
                 If KeyAscii = 46 Then
                     KeyAscii = 44
                 Else
-                    KeyAscii = 2
+                    KeyAscii = 0
                 End If
             End If
         End If
@@ -620,7 +620,7 @@ Erro_Carrega:
 
     Private Sub txttempo_KeyPress(ByRef Index As Short, ByRef KeyAscii As Short)
         If KeyAscii <> 8 And (KeyAscii < 48 Or KeyAscii > 57) Then
-            KeyAscii = 2
+            KeyAscii = 0
         End If
     End Sub
 

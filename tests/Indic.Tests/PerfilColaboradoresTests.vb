@@ -122,6 +122,10 @@ Public Class PerfilColaboradoresTests
         t.CRTBAR1.Clica("IMPRIME")
         t.opEstrLot(0).Value = True
         t.CRTBAR1.Clica("IMPRIME")
+        ' Age and service-time boxes take digits, salary boxes also a comma (a period becomes one); any other key is cancelled.
+        Assert.Equal({"7", Nothing, Nothing, ",", ",", Nothing},
+                     {Sessao.Tecla(t.txtidade(0), "7"c), Sessao.Tecla(t.txtidade(0), "a"c), Sessao.Tecla(t.txttempo(0), "a"c),
+                      Sessao.Tecla(t.txtnivelsal(0), "."c), Sessao.Tecla(t.txtnivelsal(0), ","c), Sessao.Tecla(t.txtnivelsal(0), "a"c)})
         Assert.Equal({CR77Lib.oErr.CR_TextoMsg(22), CR77Lib.oErr.CR_TextoMsg(22), "Informe a Lotação!", CR77Lib.oErr.CR_TextoMsg(449), CR77Lib.oErr.CR_TextoMsg(264)}, Sessao.Mensagens.ToArray())
         Assert.False(IO.Directory.Exists(Saida))
     End Sub

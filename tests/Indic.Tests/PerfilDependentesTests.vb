@@ -145,6 +145,8 @@ Public Class PerfilDependentesTests
             tela.CRTBAR1.Clica("IMPRIME")
             Preenche(tela)
         Next
+        ' An age box takes digits; any other key is cancelled.
+        Assert.Equal({"7", Nothing}, {Sessao.Tecla(tela.txtidade(0), "7"c), Sessao.Tecla(tela.txtidade(0), "a"c)})
         Dim msg = Function(n As Integer) CR77Lib.oErr.CR_TextoMsg(n)
         Assert.Equal({msg(22), "Informe a Lotação!", msg(449), msg(264), msg(478), msg(478)}, Sessao.Mensagens.ToArray())
         Assert.False(File.Exists(Path.Combine(saida, "raprdp.txt")))

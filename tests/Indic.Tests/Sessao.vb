@@ -99,6 +99,13 @@ Friend Module Sessao
         Return mdi.MdiChildren.OfType(Of T)().Single()
     End Function
 
+    ''' <summary>A key typed in the box: the character its KeyPress handlers let through, Nothing when they cancel it.</summary>
+    Public Function Tecla(caixa As Control, c As Char) As String
+        Dim e As New KeyPressEventArgs(c)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(caixa, {e})
+        Return If(e.Handled, Nothing, CStr(e.KeyChar))
+    End Function
+
     ''' <summary>Empties the tables a test seeds, so that it sees only its own rows.</summary>
     Public Sub Limpa(ParamArray tabelas As String())
         For Each t In tabelas
